@@ -172,8 +172,8 @@ Module Class1
     ''' </summary>
     Public Sub Delay_Miliseconds(ByVal Miliseconds As Integer)
         Dim DelayTime As Single
-        DelayTime = Timer + (Miliseconds / 1000)
-        Do Until DelayTime <= Timer
+        DelayTime = DateAndTime.Timer + (Miliseconds / 1000)
+        Do Until DelayTime <= DateAndTime.Timer
             Application.DoEvents()
         Loop
     End Sub

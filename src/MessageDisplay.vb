@@ -76,3 +76,11 @@ Public Class MessageDisplay
 
     End Sub
 End Class
+
+''' <summary>
+''' Names for MessageDisplay.DisplayType, by the answers their callers test.
+''' </summary>
+Public Enum MessageTypeSelection
+    YES_NO_RETRY_CANCEL = 2
+    ENTER_RETRY_CANCEL = 4
+End Enum

@@ -524,7 +524,7 @@ Partial Public Class SLX_CFG_IO
             SDCard.SDTimeLeft = SDCard.SDTime
             ' Timer returns seconds since midnight. tmrSD_Tick reads the same clock to work out
             ' the elapsed time.
-            SDCard.SDTimeStart = CSng(Timer)
+            SDCard.SDTimeStart = CSng(DateAndTime.Timer)
 
         Else
             'button is EQUAL to Stop Log 
@@ -581,7 +581,7 @@ Partial Public Class SLX_CFG_IO
             Else
 
                 'refresh remaning time
-                DispTime = CSng(SDCard.SDTimeLeft - (Timer - SDCard.SDTimeStart))
+                DispTime = CSng(SDCard.SDTimeLeft - (DateAndTime.Timer - SDCard.SDTimeStart))
                 If DispTime < 0 Then DispTime = 0
                 lblSDTime.Text = Format(DispTime, "#0.0")
             End If

@@ -333,10 +333,10 @@ ComErr:
 
     Private Sub Delay_Miliseconds(ByVal Miliseconds As Integer)
         Dim Waittime As Single
-        Waittime = Timer + (Miliseconds / 1000)
+        Waittime = DateAndTime.Timer + (Miliseconds / 1000)
         ' Timer counts seconds since midnight, and DoEvents keeps the form responsive so Stop can
         ' be clicked during the wait.
-        Do Until Waittime <= Timer
+        Do Until Waittime <= DateAndTime.Timer
             Application.DoEvents()
         Loop
     End Sub
@@ -371,8 +371,8 @@ ComErr:
             Serial_Port.Write(data, 0, qty)
             Data_Updated = False
             ' Waits at most a quarter second; True means some reply arrived, not that it is valid.
-            Wait += Timer + 0.25
-            Do Until (Data_Updated Or (Wait <= Timer))
+            Wait += DateAndTime.Timer + 0.25
+            Do Until (Data_Updated Or (Wait <= DateAndTime.Timer))
                 Application.DoEvents()
             Loop
             Return Data_Updated

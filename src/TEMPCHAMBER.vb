@@ -112,8 +112,8 @@ CN_ERR:
             Data_Updated = False                            ' set data updated flag to false
             ' Timer counts seconds, so a 250 ms timeout sets the deadline 0.25 s ahead. The loop
             ' pumps UI messages while it waits.
-            EndTime += Timer + (Time_Out * 0.001)           ' set time for read timeout
-            While Data_Updated = False And EndTime > Timer
+            EndTime += DateAndTime.Timer + (Time_Out * 0.001)           ' set time for read timeout
+            While Data_Updated = False And EndTime > DateAndTime.Timer
                 System.Windows.Forms.Application.DoEvents()
             End While
         End If
@@ -154,8 +154,8 @@ CN_ERR:
     ''' </summary>
     Private Sub Delay_Miliseconds(ByVal Miliseconds As Integer)
         Dim SampleTime As Double
-        SampleTime = Timer + Miliseconds / 1000
-        While SampleTime > Timer
+        SampleTime = DateAndTime.Timer + Miliseconds / 1000
+        While SampleTime > DateAndTime.Timer
             System.Windows.Forms.Application.DoEvents()
         End While
     End Sub
