@@ -265,8 +265,8 @@ Module Digital_IO
             Case Pulse_Freq_Cntr
                 If ReadRegisters(DIO_Counter_Base(Counter) + 9, ReadData, 3) Then
                     DIO_Counter(Cntr_Selected).Ticks_Per_Rev = ReadData(0)
-                    DIO_Counter(Cntr_Selected).Trigger_Selection = ReadData(1)
-                    DIO_Counter(Cntr_Selected).Input_0_Polarity = ReadData(2)
+                    DIO_Counter(Cntr_Selected).Trigger_Selection = ReadData(2)
+                    DIO_Counter(Cntr_Selected).Input_0_Polarity = ReadData(1)
                 End If
             Case Pulse_Freq_Cntr_Debounce
                 If ReadRegisters(DIO_Counter_Base(Counter) + 8, ReadData, 4) Then

@@ -902,7 +902,7 @@ Partial Public Class Main
         '
         Me.Label72.Location = New System.Drawing.Point(40, 43)
         Me.Label72.Name = "Label72"
-        Me.Label72.Size = New System.Drawing.Size(50, 15)
+        Me.Label72.Size = New System.Drawing.Size(45, 15)
         Me.Label72.TabIndex = 61
         Me.Label72.Text = ""
         '

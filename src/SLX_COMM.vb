@@ -42,7 +42,7 @@ Public Class SLX_COMM
         Dim PortCount As Integer
         cboSerialPort.Items.Clear()
         Dim i As Integer
-        Dim ComPorts(30) As String
+        Dim ComPorts(My.Computer.Ports.SerialPortNames.Count) As String
 
         For Each sp As String In My.Computer.Ports.SerialPortNames
             ComPorts(PortCount) = sp
@@ -291,6 +291,11 @@ ERR_handler:
         StringRead = ReadConfigXML("IPAddress")
         If StringRead IsNot Nothing Then
             ETH_IP_Addr = StringRead
+            ' Connect rebuilds the address from the boxes, so they and ETH_Byte take it too.
+            For i As Integer = 0 To 3
+                ETH_Byte(i) = StringRead.Split("."c)(3 - i)
+                gbIPAddress.Controls("txtIP_" & i).Text = ETH_Byte(i)
+            Next
         End If
         StringRead = ReadConfigXML("SerialPort")
         If StringRead IsNot Nothing Then

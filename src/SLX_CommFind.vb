@@ -27,8 +27,8 @@ Partial Public Class SLX_CommFind
 
         MsgBox(MsgBoxStr, MsgBoxStyle.Information)
 
-        ' Holds up to 31 port names.
-        Dim PortName() As String = New String(30) {}
+        ' One slot for each port name.
+        Dim PortName() As String = New String(My.Computer.Ports.SerialPortNames.Count) {}
         Dim NewPort As String
         For Each NewPort In My.Computer.Ports.SerialPortNames
             PortName(PortCount) = NewPort
@@ -236,7 +236,7 @@ ComErr:
         Dim Data(20) As UInt16
         ReadLogo = False
         On Error GoTo ComErr
-        If ReadRegisters(33300, Data, 9) Then
+        If ReadRegisters(33300, Data, 8) Then
             If Input_String.ToString = "Teldabex" Then
                 Return True
             End If
@@ -310,9 +310,9 @@ ComErr:
         ReadRegisters = False
 
         If Output_Serial(Sent, 8) Then
-            ' For 9 registers Rcvd is 21, so the CRC of RecvData(0) to RecvData(21) is compared
-            ' with RecvData(22) and RecvData(23).
-            Rcvd = (ReadQty * 2) + 3
+            ' For 9 registers Rcvd is 20, so the CRC of RecvData(0) to RecvData(20) is compared
+            ' with RecvData(21) and RecvData(22).
+            Rcvd = (ReadQty * 2) + 2
             Calc_CRC(RecvData, Rcvd)
             If CRCHigh <> RecvData(Rcvd + 1) Or CRCLow <> RecvData(Rcvd + 2) Then
                 Exit Function

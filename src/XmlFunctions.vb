@@ -79,9 +79,10 @@ Module XmlFunctions
         Dim XNode As Xml.XmlNode
         Dim index As Int16
 
-        ' If the file is missing, it is recreated with defaults and WriteVal is not applied on
-        ' this call. A malformed file makes Load throw, and nothing here catches it.
-        If File.Exists(XSloc) Then XDoc.Load(XSloc) Else CreateConfigXML() : Exit Sub
+        ' If the file is missing, it is recreated with defaults before WriteVal is applied. A
+        ' malformed file makes Load throw, and nothing here catches it.
+        If Not File.Exists(XSloc) Then CreateConfigXML()
+        XDoc.Load(XSloc)
 
         XNode = XDoc.SelectSingleNode("/SLX300Configuration")
         If XNode IsNot Nothing Then
@@ -108,9 +109,9 @@ Module XmlFunctions
         Dim outval As String = Nothing
 
 
-        ' If the file is missing, XDoc is never loaded on this path, so the lookup below finds no
-        ' root and Nothing is returned.
-        If File.Exists(XSloc) Then XDoc.Load(XSloc) Else T_XLM_CONFIG.CreateXML()
+        ' If the file is missing, it is created with the defaults, which are then read.
+        If Not File.Exists(XSloc) Then CreateConfigXML()
+        XDoc.Load(XSloc)
 
         XNode = XDoc.SelectSingleNode("/SLX300Configuration")
         If XNode IsNot Nothing Then

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Rules in the program's shared modules that several jobs rest on.
 ''' </summary>
+<Collection("UI")>
 Public Class Rules
 
     ''' <summary>The buffer-read quantity and the analog output voltage are refused when this says no.</summary>
