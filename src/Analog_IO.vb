@@ -19,7 +19,7 @@ Module Analog_IO
     Class Analog_Data
         Public Reading As Short
         Public Voltage As Single
-        Public Read_Buffer(20000) As Short
+        Public Read_Buffer(23999) As Short
         Public Read_Noise As Short
         Public Read_Max As Short
         Public Read_Min As Short
@@ -266,7 +266,7 @@ Module Analog_IO
         Dim Quotient As Short
         Dim Good As Boolean
 
-        Good = ReadRegisters(8192, ReadData, 91)
+        Good = ReadRegisters(8192, ReadData, 92)
 
         If Good Then
             For Chan = 0 To 11
@@ -316,7 +316,7 @@ Module Analog_IO
 
         End If
 
-        Good = ReadRegisters(8704, ReadData, 91)
+        Good = ReadRegisters(8704, ReadData, 92)
         If Good Then
             For Chan = 0 To 11
                 'Read Alarm Output
@@ -499,7 +499,7 @@ Module Analog_IO
         Read_Buffer(Qty:=pQty, Data:=Data)
         Q = 0
         ' Samples arrive interleaved in scan-list order, so list {3,5} gives 3,5,3,5. Q counts
-        ' rows and must stay within 0-20000. List_Qty must be nonzero, and pQty should be a
+        ' rows and must stay within 0-23999. List_Qty must be nonzero, and pQty should be a
         ' multiple of it so pStart + D stays inside Data.
         For pStart = 0 To pQty - 1 Step Scan.List_Qty
             For D = 0 To Scan.List_Qty - 1
@@ -538,8 +538,8 @@ Module Analog_IO
                 End If
             Next Chan
 
-            ' Read_Buffer has 20001 slots (0-20000), so the pointer wraps only after using the
-            ' last one. Only readings (DType 0) are kept in this history.
+            ' The history wraps after slot 20000 (Read_Buffer holds 24000, the most a buffer read
+            ' of one channel takes). Only readings (DType 0) are kept in this history.
             If Continuous_Pointer = 20000 Then
                 Continuous_Pointer = 0
             Else
@@ -890,8 +890,9 @@ Module Analog_IO
             Exit Function
         End If
 
-        ' Example: 2.5 V / 0.0012207 = 2048.03, which rounds to 2048 counts.
-        Counts = Math.Round(Volts / Vresolution)
+        ' Example: 2.5 V / 0.0012207 = 2048.03, which rounds to 2048 counts; 5 V gives the top
+        ' count, 4095.
+        Counts = Math.Min(Math.Round(Volts / Vresolution), 4095)
         Return Counts
 
 L0:

@@ -194,8 +194,8 @@ Module Digital_IO
                     DIO_Counter(Cntr_Selected).Frequency = 0
                     For x As Short = 0 To 1
                         DIO_Counter(Cntr_Selected).Events_Measured = (DIO_Counter(Cntr_Selected).Events_Measured << 16) + INT16toUINT16(ReadData(x + 3))
-                        DIO_Counter(Cntr_Selected).Frequency = (DIO_Counter(Cntr_Selected).Frequency << 16) + ReadData(x + 5)
-                        DIO_Counter(Cntr_Selected).Period = (DIO_Counter(Cntr_Selected).Period << 16) + ReadData(x + 9)
+                        DIO_Counter(Cntr_Selected).Frequency = (DIO_Counter(Cntr_Selected).Frequency << 16) + INT16toUINT16(ReadData(x + 5))
+                        DIO_Counter(Cntr_Selected).Period = (DIO_Counter(Cntr_Selected).Period << 16) + INT16toUINT16(ReadData(x + 9))
                         DIO_Counter(Cntr_Selected).Open_Time = (DIO_Counter(Cntr_Selected).Open_Time << 16) + INT16toUINT16(ReadData(x + 11))
                         DIO_Counter(Cntr_Selected).Closed_Time = (DIO_Counter(Cntr_Selected).Closed_Time << 16) + INT16toUINT16(ReadData(x + 13))
                         DIO_Counter(Cntr_Selected).Average_Open = (DIO_Counter(Cntr_Selected).Average_Open << 16) + INT16toUINT16(ReadData(x + 15))
@@ -215,7 +215,7 @@ Module Digital_IO
                     DIO_Counter(Cntr_Selected).Alarm_Status = ReadData(2)
                     For x As Short = 0 To 1
                         DIO_Counter(Cntr_Selected).Events_Measured = (DIO_Counter(Cntr_Selected).Events_Measured << 16) + INT16toUINT16(ReadData(x + 3))
-                        DIO_Counter(Cntr_Selected).Frequency = (DIO_Counter(Cntr_Selected).Frequency << 16) + ReadData(x + 5)
+                        DIO_Counter(Cntr_Selected).Frequency = (DIO_Counter(Cntr_Selected).Frequency << 16) + INT16toUINT16(ReadData(x + 5))
                         DIO_Counter(Cntr_Selected).Interval_Length = (DIO_Counter(Cntr_Selected).Interval_Length << 16) + INT16toUINT16(ReadData(x + 7))
                         DIO_Counter(Cntr_Selected).Interval_Max_Time = (DIO_Counter(Cntr_Selected).Interval_Max_Time << 16) + INT16toUINT16(ReadData(x + 9))
                         DIO_Counter(Cntr_Selected).Interval_Min_Time = (DIO_Counter(Cntr_Selected).Interval_Min_Time << 16) + INT16toUINT16(ReadData(x + 11))
@@ -283,7 +283,7 @@ Module Digital_IO
                     DIO_Counter(Cntr_Selected).Input_0_Polarity = ReadData(1)
                     DIO_Counter(Cntr_Selected).Sample_Weight_Average = ReadData(4)
                     For x As Short = 0 To 1
-                        DIO_Counter(Cntr_Selected).Number_Periods_To_Measure = (DIO_Counter(Cntr_Selected).Number_Periods_To_Measure << 16) + ReadData(x + 2)
+                        DIO_Counter(Cntr_Selected).Number_Periods_To_Measure = (DIO_Counter(Cntr_Selected).Number_Periods_To_Measure << 16) + INT16toUINT16(ReadData(x + 2))
                     Next
                 End If
             Case Time_Between_Events
@@ -295,13 +295,13 @@ Module Digital_IO
                     DIO_Counter(Cntr_Selected).Input_1_Polarity = ReadData(2)
                     DIO_Counter(Cntr_Selected).Sample_Weight_Average = ReadData(3)
                     For x As Short = 0 To 1
-                        DIO_Counter(Cntr_Selected).Number_Intervals_To_Measure = (DIO_Counter(Cntr_Selected).Number_Intervals_To_Measure << 16) + ReadData(x + 4)
+                        DIO_Counter(Cntr_Selected).Number_Intervals_To_Measure = (DIO_Counter(Cntr_Selected).Number_Intervals_To_Measure << 16) + INT16toUINT16(ReadData(x + 4))
                     Next
                 End If
             Case Freq_Generator
                 If ReadRegisters(DIO_Counter_Base(Counter) + 4, ReadData, 2) Then
                     For x As Short = 0 To 1
-                        DIO_Counter(Cntr_Selected).Frequency_Out = (DIO_Counter(Cntr_Selected).Frequency_Out << 16) + ReadData(x)
+                        DIO_Counter(Cntr_Selected).Frequency_Out = (DIO_Counter(Cntr_Selected).Frequency_Out << 16) + INT16toUINT16(ReadData(x))
                     Next
                 End If
             Case PWM_Generator
@@ -311,9 +311,9 @@ Module Digital_IO
                     DIO_Counter(Cntr_Selected).Time_Base = ReadData(0)
                     DIO_Counter(Cntr_Selected).Output_1_Enable = ReadData(1)
                     For x As Short = 0 To 1
-                        DIO_Counter(Cntr_Selected).Period = (DIO_Counter(Cntr_Selected).Period << 16) + ReadData(x + 3)
-                        DIO_Counter(Cntr_Selected).Output_0_Low_Time = (DIO_Counter(Cntr_Selected).Output_0_Low_Time << 16) + ReadData(x + 5)
-                        DIO_Counter(Cntr_Selected).Output_1_Low_Time = (DIO_Counter(Cntr_Selected).Output_1_Low_Time << 16) + ReadData(x + 7)
+                        DIO_Counter(Cntr_Selected).Period = (DIO_Counter(Cntr_Selected).Period << 16) + INT16toUINT16(ReadData(x + 3))
+                        DIO_Counter(Cntr_Selected).Output_0_Low_Time = (DIO_Counter(Cntr_Selected).Output_0_Low_Time << 16) + INT16toUINT16(ReadData(x + 5))
+                        DIO_Counter(Cntr_Selected).Output_1_Low_Time = (DIO_Counter(Cntr_Selected).Output_1_Low_Time << 16) + INT16toUINT16(ReadData(x + 7))
                     Next
                 End If
             Case One_Shot
@@ -322,10 +322,10 @@ Module Digital_IO
                     DIO_Counter(Cntr_Selected).Pulse_Polarity = ReadData(5)
                     DIO_Counter(Cntr_Selected).Trigger_Selection = ReadData(6)
                     For x As Short = 0 To 1
-                        DIO_Counter(Cntr_Selected).Number_Pulses_To_Generate = (DIO_Counter(Cntr_Selected).Number_Pulses_To_Generate << 16) + ReadData(x + 1)
-                        DIO_Counter(Cntr_Selected).Pulse_Length = (DIO_Counter(Cntr_Selected).Pulse_Length << 16) + ReadData(x + 7)
-                        DIO_Counter(Cntr_Selected).Pre_Delay = (DIO_Counter(Cntr_Selected).Pre_Delay << 16) + ReadData(x + 9)
-                        DIO_Counter(Cntr_Selected).Post_Delay = (DIO_Counter(Cntr_Selected).Post_Delay << 16) + ReadData(x + 11)
+                        DIO_Counter(Cntr_Selected).Number_Pulses_To_Generate = (DIO_Counter(Cntr_Selected).Number_Pulses_To_Generate << 16) + INT16toUINT16(ReadData(x + 3))
+                        DIO_Counter(Cntr_Selected).Pulse_Length = (DIO_Counter(Cntr_Selected).Pulse_Length << 16) + INT16toUINT16(ReadData(x + 7))
+                        DIO_Counter(Cntr_Selected).Pre_Delay = (DIO_Counter(Cntr_Selected).Pre_Delay << 16) + INT16toUINT16(ReadData(x + 9))
+                        DIO_Counter(Cntr_Selected).Post_Delay = (DIO_Counter(Cntr_Selected).Post_Delay << 16) + INT16toUINT16(ReadData(x + 11))
                     Next
                 End If
         End Select

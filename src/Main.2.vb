@@ -239,7 +239,7 @@ Partial Public Class Main
             ' Multiply as Integer so the check itself cannot overflow UInt16 before it is
             ' compared.
             If CInt(NumOfReads) * Scan.List_Qty > 24000 Then
-                NumOfReads = 24000 / Scan.List_Qty
+                NumOfReads = 24000 \ Scan.List_Qty
                 txtReadQty.Text = NumOfReads
                 MsgBox("Maximum number of reads can only be 24,000. Scan List Qty * Read Qty <= 24,000. With the current scan list you can only read " & _
                        NumOfReads & " samples/Ch", MsgBoxStyle.Information)
@@ -296,11 +296,11 @@ Partial Public Class Main
 
             If ckDisplayVolts.Checked = True Then
                 If Analog_In(Chan).CJC_Enable = 1 Then
-                    ' With CJC on, show a temperature: Start_Temp plus Voltage times
+                    ' With CJC on, show a temperature: Start_Temp plus the average's voltage times
                     ' TC_Resolution.
-                    lblAnalogRead(Chan).Text = Format((Analog_In(Chan).Start_Temp + (Analog_In(Chan).Voltage * Analog_In(Chan).TC_Resolution)), "#0.0 C")
+                    lblAnalogRead(Chan).Text = Format((Analog_In(Chan).Start_Temp + (Analog_In(Chan).Read_Avg * Vresolution * Analog_In(Chan).TC_Resolution)), "#0.0 C")
                 Else
-                    lblAnalogRead(Chan).Text = Format(Analog_In(Chan).Voltage, "#0.000 V")
+                    lblAnalogRead(Chan).Text = Format(Analog_In(Chan).Read_Avg * Vresolution, "#0.000 V")
                 End If
             Else
                 lblAnalogRead(Chan).Text = Format(Analog_In(Chan).Read_Avg, "#0")

@@ -272,7 +272,7 @@ Partial Public Class Main
         Else
             Cntr_Selected = 1
         End If
-        WriteSingleRegister(DIO_Counter_Base(Cntr_Selected) + 90, &H0)
+        Save_DIO_Alarm_Settings(Cntr_Selected)
 
     End Sub
 

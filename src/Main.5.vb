@@ -77,9 +77,9 @@ Partial Public Class Main
                 Value = CSng(txtAnalogOut.Text)
                 ' Both 0 V and 5 V are accepted.
                 If Value >= 0 And Value <= 5 Then
-                    ' Assigning to Int16 rounds to whole counts, and the box is rewritten with the
-                    ' voltage those counts give.
-                    DAC_Counts = Value / Vresolution
+                    ' Assigning to Int16 rounds to whole counts, 5 V giving the top count 4095, and
+                    ' the box is rewritten with the voltage those counts give.
+                    DAC_Counts = Math.Min(Value / Vresolution, 4095)
                     txtAnalogOut.Text = Format(Math.Round(DAC_Counts * Vresolution, 4), "#0.000")
 
                     Call Set_Analog_Out(DAC_Counts, Chan)

@@ -76,7 +76,9 @@ Public Class Read_Display
 
     Public Sub Log_Continuous_Chans()
         Dim Cnt1, Cnt2 As Short
-        If dgvDataDisplay.RowCount = 0 Then     'Run the Initial config of the table
+        ' A table left from a buffer read has other columns, so it is set up again as well.
+        If dgvDataDisplay.ColumnCount <> 12 Then     'Run the Initial config of the table
+            dgvDataDisplay.Columns.Clear()
             For Cnt1 = 0 To 11
                 dgvDataDisplay.Columns.Add(Cnt1, "Ch " & Cnt1)
             Next Cnt1

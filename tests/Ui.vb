@@ -82,10 +82,24 @@ Public Module Ui
         End Get
     End Property
 
+    ''' <summary>The program's other forms, by their default instances.</summary>
+    Friend ReadOnly Property App As SLX300.My.MyProject.MyForms
+        Get
+            Return SLX300.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Raises an event the tests cannot raise from outside, by calling its handler.</summary>
+    Public Sub Raise(ByVal form As Form, ByVal handler As String, ByVal sender As Object, ByVal e As EventArgs)
+        form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(form, {sender, e})
+    End Sub
+
+    Private ReadOnly DataFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Registers.txt")
+
     ''' <summary>The device stand-in with the registers of its data file, as the tests found them.</summary>
     Public Function Device() As SLX300Device.ModbusDevice
         If standIn Is Nothing Then
-            standIn = New SLX300Device.ModbusDevice(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Registers.txt"), 16)
+            standIn = New SLX300Device.ModbusDevice(DataFile, 16)
             ' Open_ETH takes the port as a Short, so a free one below 32768.
             For Each port As Integer In Enumerable.Range(15020, 100)
                 Try
@@ -98,9 +112,9 @@ Public Module Ui
         Return standIn
     End Function
 
-    ''' <summary>Connects the main window to the stand-in as SLX_COMM.Connect does, on the stand-in's port.</summary>
+    ''' <summary>Connects the main window, as SLX_COMM.Connect does, to the stand-in on its port with its first registers.</summary>
     Public Sub Connect()
-        Device()
+        Device().Load(DataFile)
         Main.Show()
         SlaveID = 16
         Assert.True(Open_ETH("127.0.0.1", CShort(standInPort)))

@@ -20,6 +20,12 @@ Public Class ModbusDevice
     ''' </summary>
     Public Sub New(ByVal dataFile As String, ByVal slaveID As Integer)
         Me.SlaveID = slaveID
+        Load(dataFile)
+    End Sub
+
+    ''' <summary>Sets the registers the data file names, and the others to 0.</summary>
+    Public Sub Load(ByVal dataFile As String)
+        Array.Clear(Registers, 0, Registers.Length)
         For Each line As String In File.ReadAllLines(dataFile)
             line = line.Split("#"c)(0).Trim()
             If line = "" Then Continue For
