@@ -42,13 +42,13 @@ Module Config_Load
                 ElseIf Line = 4 Then
                     WriteMultipleRegisters(5932, Temp_Array, 12)
                 ElseIf Line < 8 Then
-                    WriteMultipleRegisters(8192 + (Line - 80), Temp_Array, 12)
+                    WriteMultipleRegisters(8192 + (Line * 16 - 80), Temp_Array, 12)
                 ElseIf Line < 10 Then
-                    WriteMultipleRegisters(8256 + (Line - 128), Temp_Array, 12)
+                    WriteMultipleRegisters(8256 + (Line * 16 - 128), Temp_Array, 12)
                 ElseIf Line < 13 Then
-                    WriteMultipleRegisters(8704 + (Line - 160), Temp_Array, 12)
+                    WriteMultipleRegisters(8704 + (Line * 16 - 160), Temp_Array, 12)
                 ElseIf Line <= 14 Then
-                    WriteMultipleRegisters(8768 + (Line - 208), Temp_Array, 12)
+                    WriteMultipleRegisters(8768 + (Line * 16 - 208), Temp_Array, 12)
                 End If
 
                 'CFG list maps as follows: 0=ALARM,1=OUT,20-27=DIO_1 to DIO_8, 43-50=A-IN 1 to 8 ,255 is end of layout
@@ -251,12 +251,12 @@ Module Config_Load
                 Comments(9) = "ALARM-LLDB=,"
                 For Index = 0 To 11
                     'for all the analog input channels
-                    Comments(0) = Comments(0) & Analog_IO.Alarm.Mode(Index) + Analog_IO.Alarm.Limit_Type(Index) + Analog_IO.Alarm.Output(Index) + Analog_IO.Alarm.Output_Type(Index) & ","
+                    Comments(0) = Comments(0) & Analog_IO.Alarm.Mode(Index) * 10000 + Analog_IO.Alarm.Limit_Type(Index) * 1000 + Analog_IO.Alarm.Output_Type(Index) * 100 + Analog_IO.Alarm.Output(Index) & ","
                     Comments(1) = Comments(1) & Analog_IO.Alarm.High_Limit(Index) & ","
                     Comments(2) = Comments(2) & Analog_IO.Alarm.Low_Limit(Index) & ","
                     Comments(3) = Comments(3) & Analog_IO.Alarm.High_DB(Index) & ","
                     Comments(4) = Comments(4) & Analog_IO.Alarm.Low_DB(Index) & ","
-                    Comments(5) = Comments(5) & (Analog_IO.Alarm.Output2(Index) + Analog_IO.Alarm.Output_Type2(Index)) & ","
+                    Comments(5) = Comments(5) & (Analog_IO.Alarm.Output_Type2(Index) * 100 + Analog_IO.Alarm.Output2(Index)) & ","
                     Comments(6) = Comments(6) & Analog_IO.Alarm.High_High_Limit(Index) & ","
                     Comments(7) = Comments(7) & Analog_IO.Alarm.Low_Low_Limit(Index) & ","
                     Comments(8) = Comments(8) & Analog_IO.Alarm.High_High_DB(Index) & ","
@@ -308,7 +308,7 @@ Module Config_Load
                             ElseIf Row = 2 Then
                                 Comments(0) = Comments(0) & DIO_Counter(Index).Input_0_Polarity & "," & DIO_Counter(Index).Debounce_Out_Enable & "," & DIO_Counter(Index).Stay_On_Time & "," & DIO_Counter(Index).Stay_Off_Time & ","
                             ElseIf Row = 3 Then
-                                Comments(0) = Comments(0) & DIO_Counter(Index).Time_Base & "," & DIO_Counter(Index).Input_0_Polarity & "," & DIO_Counter(Index).Sample_Weight_Average & "," & DIO_Counter(Index).Number_Periods_To_Measure & ","
+                                Comments(0) = Comments(0) & DIO_Counter(Index).Time_Base & "," & DIO_Counter(Index).Input_0_Polarity & "," & DIO_Counter(Index).Number_Periods_To_Measure & "," & DIO_Counter(Index).Sample_Weight_Average & ","
                             ElseIf Row = 4 Then
                                 Comments(0) = Comments(0) & DIO_Counter(Index).Time_Base & "," & DIO_Counter(Index).Input_0_Polarity & "," & DIO_Counter(Index).Input_1_Polarity & "," & DIO_Counter(Index).Sample_Weight_Average & "," & DIO_Counter(Index).Number_Intervals_To_Measure & ","
                             End If
@@ -319,7 +319,7 @@ Module Config_Load
                             Comments(0) = Comments(0) & DIO_Counter(Index).Time_Base & "," & DIO_Counter(Index).Output_1_Enable & "," & DIO_Counter(Index).Period & "," & DIO_Counter(Index).Output_0_Low_Time & "," & DIO_Counter(Index).Output_1_Low_Time & ","
                         ElseIf Row = 7 Then
                             'the transmitted value is the difference between when the trigger input is asserted and the actual start of the pulse,
-                            Comments(0) = Comments(0) & DIO_Counter(Index).Time_Base & "," & DIO_Counter(Index).Pulse_Polarity & "," & DIO_Counter(Index).Trigger_Selection & "," & DIO_Counter(Index).Number_Pulses_To_Generate & "," & DIO_Counter(Index).Pre_Delay & "," & DIO_Counter(Index).Post_Delay & "," & DIO_Counter(Index).Pulse_Length & ","
+                            Comments(0) = Comments(0) & DIO_Counter(Index).Time_Base & "," & DIO_Counter(Index).Number_Pulses_To_Generate & "," & DIO_Counter(Index).Pulse_Polarity & "," & DIO_Counter(Index).Trigger_Selection & "," & DIO_Counter(Index).Pulse_Length & "," & DIO_Counter(Index).Pre_Delay & "," & DIO_Counter(Index).Post_Delay & ","
                         End If
                         Get_Config = Get_Config & Comments(0) & vbCrLf
                     Next

@@ -490,13 +490,13 @@ Module Digital_IO
         data(7) = UINT16toINT16(DIO_Counter(Counter).Alarm_LLLimit >> 16)
         data(9) = UINT16toINT16(DIO_Counter(Counter).Alarm_HLDB)
         data(10) = UINT16toINT16(DIO_Counter(Counter).Alarm_HHLLDB)
-        Call WriteMultipleRegisters(DIO_Counter_Base(Cntr_Selected) + 35, data, 11)
+        Call WriteMultipleRegisters(DIO_Counter_Base(Counter) + 35, data, 11)
     End Sub
     Public Sub Reset_DIO_Alarm(ByVal Counter As Short, ByVal Funct As Short)
         Dim data(16) As Short
         ' This writes eleven zero registers over the alarm block, clearing the config word, all
         ' four limits and both deadbands.
-        Dim Base As UShort = DIO_Counter_Base(Cntr_Selected) + 35
+        Dim Base As UShort = DIO_Counter_Base(Counter) + 35
         Call WriteMultipleRegisters(Base, data, 11)
     End Sub
     Public Sub Save_DIO_Alarm_Settings(ByVal Counter As Byte)

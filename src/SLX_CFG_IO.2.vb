@@ -33,8 +33,9 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub lstAnalogInConfig_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        nudAnalogIn.Value = lstAnalogInConfig.SelectedIndex
+    Private Sub lstAnalogInConfig_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstAnalogInConfig.SelectedIndexChanged
+        ' Only CJC channels are listed, so the channel is read from the row's text.
+        nudAnalogIn.Value = Val(lstAnalogInConfig.Text)
     End Sub
 
     Public Sub Load_TC_Type()
@@ -103,7 +104,7 @@ Partial Public Class SLX_CFG_IO
     End Sub
 
 
-    Private Sub btnAnalogChannelConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAnalogChannelConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalogChannelConfig.Click
         Dim chan As Byte
         Dim i As Short
         Dim CJC As Int32
@@ -227,7 +228,7 @@ Skip_0: 'Invalid
     End Sub
 
 
-    Private Sub nudAnalogIn_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAnalogIn_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAnalogIn.ValueChanged
 
         Load_Analog_Details(nudAnalogIn.Value)
 
@@ -237,7 +238,7 @@ Skip_0: 'Invalid
     Private Sub cboAnalogChType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub ckCJCEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ckCJCEnable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckCJCEnable.CheckedChanged
 
         If ckCJCEnable.Checked = True Then
 
@@ -285,11 +286,11 @@ Skip_0: 'Invalid
 
     End Sub
 
-    Private Sub nudAnalogInCal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAnalogInCal_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAnalogInCal.ValueChanged
         Load_Analog_In_Cal_Settings(nudAnalogInCal.Value)
     End Sub
 
-    Private Sub btnAnalogInOffset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAnalogInOffset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalogInOffset.Click
         Cursor.Current = Cursors.WaitCursor
 
         Calibrate_Analog_Input_Offset(nudAnalogInCal.Value, 0.05F)
@@ -308,7 +309,7 @@ Skip_0: 'Invalid
 
     End Sub
 
-    Private Sub btnAnalogInGain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAnalogInGain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalogInGain.Click
         Cursor.Current = Cursors.WaitCursor
 
         Calibrate_Analog_Input_Gain(nudAnalogInCal.Value, 4.9F)
@@ -317,15 +318,15 @@ Skip_0: 'Invalid
         Cursor.Current = Cursors.UpArrow
     End Sub
 
-    Private Sub btnResetMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnResetMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetMax.Click
         Reset_Analog_Max()
     End Sub
 
-    Private Sub btnResetMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnResetMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetMin.Click
         Reset_Analog_Min()
     End Sub
 
-    Private Sub btnResetAvg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnResetAvg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetAvg.Click
         Reset_Analog_Agv()
     End Sub
 
@@ -340,7 +341,7 @@ Skip_0: 'Invalid
 
     End Sub
 
-    Private Sub btnSetAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSetAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetAlarm.Click
         If ScanMode = "CONTIN" Then
             Set_Scan_Mode(0)
         End If
@@ -353,7 +354,7 @@ Skip_0: 'Invalid
 
     End Sub
 
-    Private Sub nudAlarmAnalog_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAlarmAnalog_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAlarmAnalog.ValueChanged
         Load_Analog_Alarm_Settings(nudAlarmAnalog.Value)
     End Sub
 
@@ -430,7 +431,7 @@ Skip_0: 'Invalid
             If Limits(4) <> Limits(5) Then
                 hi = CInt(Limits(4))
                 lo = CInt(Limits(5))
-                If hi <> 0 And hi <> 5 And lo <> 0 And lo <> 5 Then GoTo bad_limit
+                If (hi <> 0 And hi <> 5) Or (lo <> 0 And lo <> 5) Then GoTo bad_limit
 
                 ' For an analog output, default 0 gives OutType 100 and default 5 gives 200.
                 If Limits(4) = 0 Then
@@ -551,11 +552,11 @@ bad_limit:
                         cboHHAOutChan.Text = Alarm.Output2(Chan)
 
                         If Alarm.Output_Type2(Chan) = 2 Then
-                            txtHHDefault.Text = 1
-                            txtHHTrip.Text = 0
-                        Else
                             txtHHDefault.Text = 0
                             txtHHTrip.Text = 1
+                        Else
+                            txtHHDefault.Text = 1
+                            txtHHTrip.Text = 0
                         End If
                     End If
                 Else
@@ -635,7 +636,7 @@ bad_limit:
 
     End Sub
 
-    Private Sub btnAlarmReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlarmReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlarmReset.Click
 
         Dim buffer(10) As Short
 
@@ -658,7 +659,7 @@ bad_limit:
 
     End Sub
 
-    Private Sub rbHHAReg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbHHAReg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbHHAReg.CheckedChanged, rbHHADig.CheckedChanged, rbHHAAnlg.CheckedChanged
 
         Dim ct As Integer
         Dim i As Integer
@@ -693,7 +694,7 @@ bad_limit:
 
     End Sub
 
-    Private Sub rbHAReg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbHAReg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbHAReg.CheckedChanged, rbHADig.CheckedChanged, rbHAAnlg.CheckedChanged
 
         Dim ct As Integer
         Dim i As Integer

@@ -19,7 +19,7 @@ Partial Public Class SLX_CFG_IO
 
 #Region "Cbi Analog IN"
 
-    Private Sub cbSampleRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSampleRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSampleRate.SelectedIndexChanged
 
         Dim SR As Integer = 0
         Select Case cbSampleRate.SelectedIndex
@@ -76,7 +76,7 @@ Partial Public Class SLX_CFG_IO
         cboSampleSize.Text = Analog_IO.AIN_Sample_Size / 10
     End Sub
 
-    Private Sub cboSampleSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboSampleSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSampleSize.SelectedIndexChanged
         'Called if form focus is clicking in the combo box or tab'ing to it. Must use SelectedIndexChanges event to account for down arrwos. DONT FUCKING CHANGE
         Dim Size As Int16 = cboSampleSize.Text
         ' The size is sent only when it differs from the device value, so reselecting the same
@@ -104,8 +104,8 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnScanListAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If lstScanList.Items.Count < 49 Then
+    Private Sub btnScanListAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScanListAdd.Click
+        If lstScanList.Items.Count < 48 Then
             ' Continuous scanning is paused around every device write on this form and resumed
             ' afterwards. Keep both halves so a running scan is restarted.
             If ScanMode = "CONTIN" Then
@@ -125,7 +125,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnScanListRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScanListRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScanListRemove.Click
         Dim c As Byte
 
         If lstScanList.Items.Count > 0 Then
@@ -153,7 +153,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnSaveAnalogIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAnalogIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogIn.Click
         If (ScanMode = "CONTIN") Then
             Analog_IO.Set_Scan_Mode(0)
         End If
@@ -172,7 +172,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnSaveAnalogIn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAnalogIn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogIn2.Click
         If (ScanMode = "CONTIN") Then
             Analog_IO.Set_Scan_Mode(0)
         End If
@@ -185,7 +185,7 @@ Partial Public Class SLX_CFG_IO
         End If
     End Sub
 
-    Private Sub btnSaveAnalogAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAnalogAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogAlarm.Click
 
         If (ScanMode = "CONTIN") Then
             Analog_IO.Set_Scan_Mode(0)
@@ -201,7 +201,7 @@ Partial Public Class SLX_CFG_IO
 
 #Region "Analog Out"
 
-    Private Sub btnSaveAnalogOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAnalogOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogOut.Click
 
         If (ScanMode = "CONTIN") Then
             Analog_IO.Set_Scan_Mode(0)
@@ -223,7 +223,7 @@ Partial Public Class SLX_CFG_IO
         cboAOut_Cal.Text = 0
     End Sub
 
-    Private Sub btnSetAoutD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSetAoutD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetAoutD.Click
         Dim Volt As Single
         Dim bin As Int16
         ' CSng throws on text that is not a number. The 0 to 5 V check runs only after a
@@ -275,14 +275,14 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub cboAout_Default_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboAout_Default_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAout_Default.SelectedIndexChanged
         Dim Chan As Integer
 
         Chan = cboAout_Default.Text
         txtAoutDefault.Text = Format(Math.Round(Analog_IO.Analog_Output.OutDefault(Chan) * Analog_IO.Vresolution, 4), "#0.000")
     End Sub
 
-    Private Sub cboAOut_Cal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboAOut_Cal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAOut_Cal.SelectedIndexChanged
         Load_AOut_Slope_Detalis(cboAOut_Cal.Text)
     End Sub
 
@@ -295,7 +295,7 @@ Partial Public Class SLX_CFG_IO
         txtAOut_b1.Text = Analog_IO.Analog_Output.b_1(Chan)
     End Sub
 
-    Private Sub btnAOut_Cal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAOut_Cal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAOut_Cal.Click
         Dim Chan As Int16
         ' CShort throws if no channel is entered.
         Chan = CShort(cboAOut_Cal.Text)
@@ -303,7 +303,7 @@ Partial Public Class SLX_CFG_IO
         Load_AOut_Slope_Detalis(Chan)
     End Sub
 
-    Private Sub btnOpenDacFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOpenDacFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenDacFile.Click
         Open_DAC_Burst_File()
     End Sub
 
@@ -328,7 +328,7 @@ Partial Public Class SLX_CFG_IO
         End If
 
     End Sub
-    Private Sub btnDacLoadBurstFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDacLoadBurstFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDacLoadBurstFile.Click
         If DAC_Burst_File <> vbNullString Then
             Load_DAC_Burst_File(DAC_Burst_File)
         End If
@@ -352,7 +352,7 @@ Partial Public Class SLX_CFG_IO
         lblDACInterval.Text = Analog_IO.Analog_Output.Interval & " ms"
     End Sub
 
-    Private Sub btnSetDACInterval_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSetDACInterval_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetDACInterval.Click
 
         If (ScanMode = "CONTIN") Then
             Analog_IO.Set_Scan_Mode(0)
@@ -370,7 +370,7 @@ Partial Public Class SLX_CFG_IO
 
 #Region "DIGITAL INPUT/OUTPUT"
 
-    Private Sub cboCounter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboCounter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCounter.SelectedIndexChanged
         Counter = cboCounter.SelectedIndex
         ' Resetting to function 0 fires cboSpecialFunction_SelectedIndexChanged, which reloads the
         ' alarm view for the new counter. If the index is already 0, no event fires and the view
@@ -380,7 +380,7 @@ Partial Public Class SLX_CFG_IO
         End If
     End Sub
 
-    Private Sub cboSpecialFunction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboSpecialFunction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSpecialFunction.SelectedIndexChanged
         Special_Function = cboSpecialFunction.SelectedIndex
 
         If Special_Function >= 0 Then
@@ -469,7 +469,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnSetDAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSetDAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetDAlarm.Click
         Configure_DIO_Alarm()
     End Sub
 
@@ -526,7 +526,7 @@ Partial Public Class SLX_CFG_IO
     End Sub
 
 
-    Private Sub btnResetDAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnResetDAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetDAlarm.Click
         Dim Funct As Byte
 
         Funct = cboSpecialFunction.SelectedIndex
@@ -536,7 +536,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnSaveDIOAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveDIOAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDIOAlarm.Click
 
         ' Nothing is saved while the function is at index 0.
         If cboSpecialFunction.SelectedIndex > 0 Then
@@ -576,20 +576,20 @@ Partial Public Class SLX_CFG_IO
         End If
     End Sub
 
-    Private Sub lstDIOConfig_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstDIOConfig_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDIOConfig.SelectedIndexChanged
         ' The list row index is used as the channel number, which holds while every channel adds
         ' exactly one row in order.
         nudDIOChannel.Value = lstDIOConfig.SelectedIndex
     End Sub
 
-    Private Sub nudDIOChannel_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudDIOChannel_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDIOChannel.ValueChanged
         ' The configuration code is used as the combo index, so cboDIOconfig must list VACANT,
         ' INPUT, OUTPUT, ALARM in that order. DIO_Channel_Config matches on those same texts.
         cboDIOconfig.SelectedIndex = Digital_Channel.Configuration(nudDIOChannel.Value)
     End Sub
 
 
-    Private Sub btnConfigDigitalChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnConfigDigitalChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfigDigitalChannel.Click
 
         DIO_Channel_Config(cboDIOconfig.Text, nudDIOChannel.Value)
         Update_Digital_List()
@@ -628,7 +628,7 @@ Partial Public Class SLX_CFG_IO
         End Select
     End Sub
 
-    Private Sub btnSaveDIODefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveDIODefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDIODefault.Click
         ' The channel defaults are written first, then after 100 ms the configuration is saved.
         Set_DIO_Chan_Default()
         Delay_Miliseconds(100)
@@ -656,7 +656,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnToggOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnToggOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToggOut.Click
         Dim Chan As Byte
 
         ' Only the local default is flipped here. It reaches the device when the defaults are

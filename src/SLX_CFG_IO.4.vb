@@ -33,12 +33,12 @@ Partial Public Class SLX_CFG_IO
     End Sub
 
     'New communication setttings
-    Private Sub btnSaveSerial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveSerial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSerial.Click
         New_Serial_Settings()
         ' The new values are written now, but the module uses them only after a power cycle.
         MsgBox("Changes made to the Communication Settings do not take effect until the next power cycle.", MsgBoxStyle.Information)
     End Sub
-    Private Sub btnSaveETH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveETH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveETH.Click
         New_ETH_Address()
         MsgBox("Changes made to the Communication Settings do not take effect until the next power cycle.", MsgBoxStyle.Information)
     End Sub
@@ -78,27 +78,27 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnDigitalResetDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDigitalResetDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDigitalResetDefault.Click
         Digital_IO.Reset_Digital(255)
     End Sub
 
-    Private Sub btnDigitalReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDigitalReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDigitalReset.Click
         Digital_IO.Reset_Digital(0)
     End Sub
 
     'Analog ports reset to default
-    Private Sub btnAnalogReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAnalogReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalogReset.Click
         Analog_IO.Reset_Analog(0)
     End Sub
     'Analog ports reset to factory
-    Private Sub btnAnalogResetDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAnalogResetDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalogResetDefault.Click
         Analog_IO.Reset_Analog(255)
     End Sub
 
-    Private Sub btnSaveConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveConfig.Click
         SaveConfigToFile()
     End Sub
-    Private Sub btnViewConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnViewConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewConfig.Click
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -148,9 +148,8 @@ Partial Public Class SLX_CFG_IO
         If F = vbNullString Then Exit Sub
 
         Dim FILE_NAME As String = F
-        ' The second argument True opens the file for appending, so saving onto an existing file
-        ' adds to its end instead of replacing it.
-        Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+        ' The second argument False replaces an existing file, so Load_Config finds only its lines.
+        Dim objWriter As New System.IO.StreamWriter(FILE_NAME, False)
 
         ' Stops one short of the end. Text that ends in a line break leaves an empty last entry in
         ' Lines, and that entry is not written.
@@ -167,7 +166,7 @@ Partial Public Class SLX_CFG_IO
     End Sub
 
 
-    Private Sub btnOpenConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOpenConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenConfig.Click
         OpenConfigFile()
     End Sub
 
@@ -208,7 +207,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnLoadConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLoadConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadConfig.Click
         Load_Config()
     End Sub
 
@@ -236,7 +235,7 @@ Partial Public Class SLX_CFG_IO
     End Sub
 
     'Sample Mode change
-    Private Sub btnSampleModeSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSampleModeSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSampleModeSet.Click
         ' The combo box index is written as the sample-mode value, and ReadSampleMode reads it
         ' back from the same register.
         Comm_FieldTalk.WriteSingleRegister(4944, cboSampleMode.SelectedIndex)
@@ -260,7 +259,7 @@ Partial Public Class SLX_CFG_IO
         nudDateCode.Value = Mid$(Digital_IO.Board.Date_Code, 1, 4)
     End Sub
 
-    Private Sub btnWriteSerialNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnWriteSerialNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteSerialNo.Click
 
         Dim Value As String
         Dim Size As Integer
@@ -295,13 +294,13 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnSaveSerialNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveSerialNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSerialNo.Click
         ' Writes the character code of "D" (68) to register 33390, separate from
         ' WriteSerialNumber.
         Comm_FieldTalk.WriteSingleRegister(33390, Asc("D"))
     End Sub
 
-    Private Sub btnWriteDateCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnWriteDateCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteDateCode.Click
 
         Dim Value As String
         Dim Size As Integer
@@ -417,7 +416,7 @@ Partial Public Class SLX_CFG_IO
     End Sub
 
     'SD card interval and count; FileSize value is calculated
-    Private Sub btnSDInterval_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSDInterval_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSDInterval.Click
         'Write interval and count and refresh FileSize UI
         SDCard.SDInterval = CLng(nudSDInterval.Value)
         SDCard.SDSampleQty = CLng(nudSDSampleQty.Value)
@@ -453,7 +452,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub btnSDWriteAddr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSDWriteAddr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSDWriteAddr.Click
         'Write Addresses and Refresh File Size
         SDCard.SDStartAddr(0) = nudSDAddr0.Value
         SDCard.SDAddrQty(0) = nudSDAddrQty0.Value
@@ -472,7 +471,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub txtSDFile_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSDFile_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSDFile.KeyPress
         'Accepts file name no longer than 7 alphanumeric
         If Len(txtSDFile.Text) > 6 Then
             ' Backspace is still accepted once the name reaches seven characters, so the name can
@@ -484,12 +483,12 @@ Partial Public Class SLX_CFG_IO
         End If
     End Sub
 
-    Private Sub btnFileName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFileName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFileName.Click
         'Write File Name to Register
         SDCard.WriteSDFileName(txtSDFile.Text)
     End Sub
 
-    Private Sub btnSDStartLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSDStartLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSDStartLog.Click
         SDstartLog()
     End Sub
 
@@ -560,7 +559,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub tmrSD_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tmrSD_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrSD.Tick
         'Refresh Timer
 
         Dim DispTime As Single
@@ -647,7 +646,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub TabPage6_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabPage6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage5.Leave
         'Stop sd timer thread if tab deselected
         tmrSD.Stop()
     End Sub

@@ -352,5 +352,20 @@ Partial Public Class SLX_CFG_IO
     Private Low_Limit As Integer
     Private DeadBand As Integer
 
+    Private Sub SLX_CFG_IO_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The checks in this form read ScanMode, so it takes the mode Main left the module in.
+        ScanMode = ScanModeStr
+        ' Analog input first, the SD card last because it starts tmrSD.
+        Load_Analog_In_Settings()
+        Load_Analog_Out_Data()
+        DigitalIO_Configuration()
+        Load_Comm_Settings()
+        Load_SDCard_Settings()
+    End Sub
+
+    Private Sub SLX_CFG_IO_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Main's poll resumes, as it does when the other child windows close.
+        Main.tmrMain.Enabled = True
+    End Sub
 
 End Class
