@@ -180,4 +180,25 @@ Public Class ConfigureIO
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Module_communication_settings_are_shown_and_written_and_resets_sent()
+        Ui.Run(Sub()
+                   Dim window As SLX300.SLX_CFG_IO = Open()
+                   window.TabControl1.SelectedTab = window.TabPage4
+                   Assert.Equal({6, 2, "127", "1"}, {window.cboBaudRate.SelectedIndex, window.cboParity.SelectedIndex, window.txtIP_3.Text, window.txtIP_0.Text})
+                   window.cboParity.SelectedIndex = 1
+                   window.btnSaveSerial.PerformClick()
+                   window.txtIP_0.Text = "2"
+                   window.btnSaveETH.PerformClick()
+                   Assert.Equal({7, 1, 127, 0, 0, 2}, {Register(33401), Register(33402), Register(33405), Register(33406), Register(33407), Register(33408)})
+                   Assert.Equal(2, Messages.Count)
+                   window.btnDigitalResetDefault.PerformClick()
+                   Assert.Equal(255, Register(32769))
+                   Ui.Device().Registers(8960) = 9
+                   window.btnAnalogReset.PerformClick()
+                   Assert.Equal(0, Register(8960))
+                   Close(window)
+               End Sub)
+    End Sub
+
 End Class
