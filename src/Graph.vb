@@ -178,7 +178,7 @@ Public Class Graph
 
     ''' <summary>
     ''' Index i maps to checkbox "CH i" and to plot i, in the same order as Analog_In. In BUFFER
-    ''' mode only the channels in Scan.Chan_List, 0 through List_Qty, are checked. In CONTIN mode
+    ''' mode only the channels in Scan.Chan_List, 0 through List_Qty - 1, are checked. In CONTIN mode
     ''' all are checked, and any other mode leaves the checks as they are.
     ''' </summary>
     Private Sub Declare_Arrays()
@@ -220,7 +220,7 @@ Public Class Graph
                 ArrayChanCheck(n_samples).Checked = False
             Next
             '-        Check all of the active channels at first enter
-            For samples = 0 To Scan.List_Qty
+            For samples = 0 To Scan.List_Qty - 1
                 ArrayChanCheck(Scan.Chan_List(samples)).Checked = True
             Next
 
