@@ -12,7 +12,8 @@ End Class
 ''' <summary>
 ''' Test helper. The program's forms are default instances that live on one thread, so every step
 ''' runs on one shared thread. A message box that a step raises is answered at once and its text
-''' kept in Messages. The device stand-in serves on a free port below 32768 for the tests that need a module.
+''' kept in Messages; a file dialog gets FileAnswer. The device stand-in serves on a free port below
+''' 32768 for the tests that need a module.
 ''' </summary>
 Public Module Ui
     Public ReadOnly Messages As New List(Of String)
@@ -50,14 +51,32 @@ Public Module Ui
         If failure IsNot Nothing Then Throw New TargetInvocationException(failure)
     End Sub
 
+    ''' <summary>The file name a file dialog is answered with; Nothing cancels it.</summary>
+    Public FileAnswer As String
+
     Private Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If box.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                 box.Close()
+            ElseIf box.GetType().Name = "DialogForm" Then
+                Dim parts As List(Of Control) = Descendants(box)
+                If FileAnswer IsNot Nothing Then
+                    parts.OfType(Of ComboBox).First(Function(name) name.GetType() Is GetType(ComboBox) AndAlso name.DropDownStyle = ComboBoxStyle.DropDown).Text = FileAnswer
+                End If
+                parts.OfType(Of Button).First(Function(button) If(FileAnswer Is Nothing, {"Cancel"}, {"Save", "Open"}).Contains(button.Text)).PerformClick()
             End If
         Next
     End Sub
+
+    Private Function Descendants(ByVal parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each child As Control In parent.Controls
+            found.Add(child)
+            found.AddRange(Descendants(child))
+        Next
+        Return found
+    End Function
 
     ''' <summary>
     ''' Disposes the forms the tests made, on their own thread. Left to the finalizers at exit, they
