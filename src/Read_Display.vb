@@ -14,7 +14,9 @@ Public Class Read_Display
         Next Cnt1
         Cnt3 = 0
 
-        dgvDataDisplay.RowCount = Read_Qty + 3
+        ' The count includes the grid's empty new row, so four more than the readings make room
+        ' for Max, Min and Avg.
+        dgvDataDisplay.RowCount = Read_Qty + 4
         For Cnt2 = 0 To Read_Qty - 1
             dgvDataDisplay.Rows(Cnt2).HeaderCell.Value = (Cnt2 + 1).ToString
             dgvDataDisplay.RowHeadersWidthSizeMode = DataGridViewRowHeadersWidthSizeMode.AutoSizeToFirstHeader
