@@ -14,6 +14,10 @@ Public Class Connection
                    Assert.Equal({"Teldabex", "SLX300 I/O Module", "Date Code: 2612", "Serial #: 1234567-01", "FW 1: V1.10", "FW 2: V2.03", "FW 3: V1.05", "Config SW Tool V1.50"}, about)
                    Assert.True(Main.grpAnalogData.Enabled)
                    Assert.False(Main.ConnectToolStripMenuItem.Enabled)
+                   Assert.Equal({"2 = OUTPUT", "0.000", "Run Burst File"}, {Main.lstDIOConfig.SelectedItem, Main.txtAnalogOut.Text.Replace(",", "."), Main.btnOutputBurst.Text})
+                   Assert.Equal({"Pulse/Freq Counter", "Input 0 Polarity", "Negative", "Negative", "1"}, {Main.cboDIOFunctions_0.Text, Main.Label17.Text, Main.cboSettings_1.Text, Main.cboSettings_2.Text, Main.txtSettings_1.Text})
+                   Assert.Equal({"Frequency Generator", "40000"}, {Main.cboDIOFunctions_1.Text, Main.txtSettings_1b.Text})
+                   Assert.Equal({0, 1, 2, 3}, Scan.Chan_List.Take(Scan.List_Qty).Select(Function(channel) CInt(channel)))
                    Main.Close_Serial_Port()
                End Sub)
     End Sub
