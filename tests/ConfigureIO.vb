@@ -2,10 +2,6 @@
 <Collection("UI")>
 Public Class ConfigureIO
 
-    Private Shared Function Register(ByVal address As Integer) As Integer
-        Return Ui.Device().Registers(address)
-    End Function
-
     ''' <summary>Connects, lets the test give the module its settings, and opens the window from the menu.</summary>
     Private Shared Function Open(Optional ByVal settings As Action = Nothing) As SLX300.SLX_CFG_IO
         Ui.Connect()
@@ -126,7 +122,7 @@ Public Class ConfigureIO
                    window.cboAlarmOutput.SelectedIndex = 2
                    window.txtHLimit.Text = "100000"
                    window.btnSetDAlarm.PerformClick()
-                   Assert.Equal({2122, 1, 34464 - 65536 + 65536}, {Register(32935), Register(32938), Register(32939)})
+                   Assert.Equal({2122, 1, 34464}, {Register(32935), Register(32938), Register(32939)})
                    Assert.Equal(0, Register(33035))
                    window.btnSaveDIOAlarm.PerformClick()
                    Assert.Equal(1, Register(32990))

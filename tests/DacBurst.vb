@@ -5,10 +5,6 @@ Imports Excel = Microsoft.Office.Interop.Excel
 <Collection("UI")>
 Public Class DacBurst
 
-    Private Shared Function Registers(ByVal start As Integer, ByVal count As Integer) As Integer()
-        Return Enumerable.Range(start, count).Select(Function(address) CInt(CShort(If(Ui.Device().Registers(address) > 32767, Ui.Device().Registers(address) - 65536, Ui.Device().Registers(address))))).ToArray()
-    End Function
-
     <Fact>
     Public Sub Burst_file_columns_reach_the_outputs_in_writes_of_ten_and_an_end_marker()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "slx300-burst.xls")
@@ -25,9 +21,9 @@ Public Class DacBurst
         Ui.Run(Sub()
                    Ui.Connect()
                    Load_DAC_Burst_Data(file)
-                   Assert.Equal({1024, 1024, -1}, Registers(4432, 3))
-                   Assert.Equal({4095, 4100}, Registers(4448, 2))
-                   Assert.Equal(-1, Registers(4464, 1)(0))
+                   Assert.Equal({1024, 1024, -1}, SignedRegisters(4432, 3))
+                   Assert.Equal({4095, 4100}, SignedRegisters(4448, 2))
+                   Assert.Equal(-1, SignedRegisters(4464, 1)(0))
                    Main.Close_Serial_Port()
                End Sub)
     End Sub

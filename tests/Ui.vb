@@ -131,6 +131,16 @@ Public Module Ui
         Return standIn
     End Function
 
+    ''' <summary>A register of the stand-in, as the module holds it.</summary>
+    Public Function Register(ByVal address As Integer) As Integer
+        Return Device().Registers(address)
+    End Function
+
+    ''' <summary>Registers of the stand-in read as the program's Short values.</summary>
+    Public Function SignedRegisters(ByVal start As Integer, ByVal count As Integer) As Integer()
+        Return Enumerable.Range(start, count).Select(Function(address) CInt(UINT16toINT16(Device().Registers(address)))).ToArray()
+    End Function
+
     ''' <summary>Connects the main window, as SLX_COMM.Connect does, to the stand-in on its port with its first registers.</summary>
     Public Sub Connect()
         Device().Load(DataFile)

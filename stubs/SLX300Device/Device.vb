@@ -82,7 +82,7 @@ Public Class ModbusDevice
     End Sub
 
     ''' <summary>The reply to one request (function code and data).</summary>
-    Public Function Answer(ByVal request() As Byte) As Byte()
+    Private Function Answer(ByVal request() As Byte) As Byte()
         Dim functionCode As Byte = request(0)
         Dim address As Integer = request(1) * 256 + request(2)
         Dim count As Integer = request(3) * 256 + request(4)
