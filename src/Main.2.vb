@@ -55,6 +55,7 @@ Partial Public Class Main
             SLX_CFG_IO.lstDIOStatus.Height = lstDIOConfig.Height
             SLX_CFG_IO.lstAnalogInConfig.Height = (12 * lstDIOConfig.ItemHeight) + 8
         End If
+        AboutToolStripMenuItem.DropDown.Items.Clear()
         AboutToolStripMenuItem.DropDownItems.Add(SoftwareVersion)
 
         ScreenAdjust()

@@ -81,7 +81,7 @@ Partial Public Class Main
                                 ' e.g. 4 channels × 100 points = 400 samples.
                                 ReadQty = Scan.List_Qty * Graph_Display_Samples
                                 Read_Buffer_Scan_List(ReadQty, Scan.Chan_List, Scan.List_Qty)
-                                Graph.Update_Graph()
+                                If ckGraph.Checked Then Graph.Update_Graph()
                             Else
                                 Set_Scan_Mode(Buffer)
                                 Button_Buffer_Read()

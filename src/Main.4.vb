@@ -344,10 +344,10 @@ Partial Public Class Main
             End If
 
             ' *** Generate first part of the reading string
-            ReadString = "Armed = " & DIO_Counter(Counter).Armed & vbCr
-            ' Every function starts with these two lines. Each later line is joined with vbCr, and
+            ReadString = "Armed = " & DIO_Counter(Counter).Armed & vbCrLf
+            ' Every function starts with these two lines. Each later line is joined with vbCrLf, and
             ' the last line has no trailing break.
-            ReadString &= "Status = " & DIO_Counter(Counter).Status & vbCr
+            ReadString &= "Status = " & DIO_Counter(Counter).Status & vbCrLf
 
             'Configure the Start button after Start status is false (aborted)
             If DIO_Counter(Counter).Armed = False And btnFunctionArm(Counter).Text = "Stop" Then
@@ -362,44 +362,44 @@ Partial Public Class Main
             ' to the first part of the reading string.
             Select Case Funct
                 Case Digital_IO.Pulse_Freq_Cntr
-                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCr
-                    ReadString &= "Pulse Count = " & DIO_Counter(Counter).Pulse_Count & vbCr
-                    ReadString &= "Frequency = " & DIO_Counter(Counter).Frequency & " Hz" & vbCr   ' Show as floating number
-                    ' RPM is the last line for this function, so it gets no vbCr.
+                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCrLf
+                    ReadString &= "Pulse Count = " & DIO_Counter(Counter).Pulse_Count & vbCrLf
+                    ReadString &= "Frequency = " & DIO_Counter(Counter).Frequency & " Hz" & vbCrLf   ' Show as floating number
+                    ' RPM is the last line for this function, so it gets no vbCrLf.
                     ReadString &= "RPM = " & DIO_Counter(Counter).RPM                   ' Display as an unsigned number. In auto, may not be updating often enough.
                     rtxtReadings(Counter).Text = ReadString
 
                 Case Digital_IO.Pulse_Freq_Cntr_Debounce
-                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCr
-                    ReadString &= "Pulse Count = " & DIO_Counter(Counter).Pulse_Count & vbCr
+                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCrLf
+                    ReadString &= "Pulse Count = " & DIO_Counter(Counter).Pulse_Count & vbCrLf
                     ReadString &= "Frequency = " & DIO_Counter(Counter).Frequency & " Hz" ' Show as floating number in Hz
                     rtxtReadings(Counter).Text = ReadString
 
                 Case Digital_IO.Waveform_Meas
-                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCr
-                    ReadString &= "# Events = " & DIO_Counter(Counter).Events_Measured & vbCr
-                    ReadString &= "Frequency = " & DIO_Counter(Counter).Frequency & " Hz" & vbCr
+                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCrLf
+                    ReadString &= "# Events = " & DIO_Counter(Counter).Events_Measured & vbCrLf
+                    ReadString &= "Frequency = " & DIO_Counter(Counter).Frequency & " Hz" & vbCrLf
                     ' Example: 45.678 shows as "45.68%" and 0.5 as "0.50%". There is always at
                     ' least one digit before the point.
-                    ReadString &= "Duty Cycle = " & Format(DIO_Counter(Counter).Duty_Cycle_Combined, "#0.00") & "%" & vbCr
-                    ReadString &= "Period = " & DIO_Counter(Counter).Period & vbCr
-                    ReadString &= "Open Time = " & DIO_Counter(Counter).Open_Time & vbCr
-                    ReadString &= "Closed Time = " & DIO_Counter(Counter).Closed_Time & vbCr
-                    ReadString &= "Avg Open Time = " & DIO_Counter(Counter).Average_Open & vbCr
-                    ReadString &= "Avg Closed Time = " & DIO_Counter(Counter).Average_Closed & vbCr
-                    ReadString &= "Max Open Time = " & DIO_Counter(Counter).Max_Open & vbCr
-                    ReadString &= "Min Open Time = " & DIO_Counter(Counter).Min_Open & vbCr
-                    ReadString &= "Max Closed Time = " & DIO_Counter(Counter).Max_Closed & vbCr
+                    ReadString &= "Duty Cycle = " & Format(DIO_Counter(Counter).Duty_Cycle_Combined, "#0.00") & "%" & vbCrLf
+                    ReadString &= "Period = " & DIO_Counter(Counter).Period & vbCrLf
+                    ReadString &= "Open Time = " & DIO_Counter(Counter).Open_Time & vbCrLf
+                    ReadString &= "Closed Time = " & DIO_Counter(Counter).Closed_Time & vbCrLf
+                    ReadString &= "Avg Open Time = " & DIO_Counter(Counter).Average_Open & vbCrLf
+                    ReadString &= "Avg Closed Time = " & DIO_Counter(Counter).Average_Closed & vbCrLf
+                    ReadString &= "Max Open Time = " & DIO_Counter(Counter).Max_Open & vbCrLf
+                    ReadString &= "Min Open Time = " & DIO_Counter(Counter).Min_Open & vbCrLf
+                    ReadString &= "Max Closed Time = " & DIO_Counter(Counter).Max_Closed & vbCrLf
                     ReadString &= "Min Closed Time = " & DIO_Counter(Counter).Min_Closed
                     rtxtReadings(Counter).Text = ReadString
 
                 Case Digital_IO.Time_Between_Events
-                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCr
-                    ReadString &= "# Measured = " & DIO_Counter(Counter).Events_Measured & vbCr
-                    ReadString &= "Frequency = " & DIO_Counter(Counter).Frequency & " Hz" & vbCr
-                    ReadString &= "Interval Length = " & DIO_Counter(Counter).Interval_Length & vbCr
-                    ReadString &= "Interval Maximum = " & DIO_Counter(Counter).Interval_Max_Time & vbCr
-                    ReadString &= "Interval Minimum = " & DIO_Counter(Counter).Interval_Min_Time & vbCr
+                    ReadString &= "Alarm Status = " & DIO_Counter(Counter).Alarm_Status & vbCrLf
+                    ReadString &= "# Measured = " & DIO_Counter(Counter).Events_Measured & vbCrLf
+                    ReadString &= "Frequency = " & DIO_Counter(Counter).Frequency & " Hz" & vbCrLf
+                    ReadString &= "Interval Length = " & DIO_Counter(Counter).Interval_Length & vbCrLf
+                    ReadString &= "Interval Maximum = " & DIO_Counter(Counter).Interval_Max_Time & vbCrLf
+                    ReadString &= "Interval Minimum = " & DIO_Counter(Counter).Interval_Min_Time & vbCrLf
                     ReadString &= "Interval Average = " & DIO_Counter(Counter).Interval_Average_Time
                     rtxtReadings(Counter).Text = ReadString
 

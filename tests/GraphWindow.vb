@@ -57,9 +57,9 @@ Public Class GraphWindow
                End Sub)
     End Sub
 
-    ''' <summary>In BUFFER mode the scanned channels are checked, and no other.</summary>
+    ''' <summary>In BUFFER mode the scanned channels are checked, and no other; a close during a loop read ends the drawing.</summary>
     <Fact>
-    Public Sub Graph_in_buffer_mode_checks_the_scan_list_and_draws_each_loop_read()
+    Public Sub Graph_in_buffer_mode_checks_the_scan_list_and_draws_each_loop_read_until_closed()
         Ui.Run(Sub()
                    Ui.Connect()
                    Scan.Chan_List(Scan.List_Qty) = 7
@@ -73,8 +73,11 @@ Public Class GraphWindow
                    Main.Update_Screen()
                    Assert.Equal({2000.0, 2001.0}, Plotted(graph.WaveformPlot0).Take(2))
                    Assert.Equal(1002.0, Plotted(graph.WaveformPlot1)(1))
+                   ' Closed while the next read waits and pumps messages, the window is not drawn after it.
+                   graph.BeginInvoke(New Action(AddressOf graph.Close))
+                   Main.Update_Screen()
+                   Assert.False(Main.ckGraph.Checked)
                    Main.ckLoopRead.Checked = False
-                   graph.Close()
                    Graph_Display_Samples = 500
                    Main.Close_Serial_Port()
                End Sub)

@@ -1,7 +1,10 @@
 ' Plain stand-in for the SLX300 I/O module, which cannot be had here: a Modbus TCP slave with one
 ' register memory. Function 4 (and 3) reads it, functions 6 and 16 write it, and every write is
-' printed. Its first contents come from a plain text data file (Registers.txt beside it). It does
-' nothing else: no scanning, alarms or counters of its own.
+' printed. Its first contents come from a plain text data file (Registers.txt beside it). Like the
+' module, it keeps each counter bank's settings per function: writing a bank's function register
+' (32900, 33000) keeps the bank's registers base+2 to base+89 for the function left and brings
+' back those kept for the function chosen (zeros for one never set). It does nothing else: no
+' scanning, alarms or counters of its own.
 '   SLX300Device [--port N] [--slave N] [--data FILE]      (defaults: 502, 16, Registers.txt)
 Imports System.IO
 Imports System.Net
@@ -12,6 +15,8 @@ Public Class ModbusDevice
     ''' <summary>The register memory, addressed as the requests address it (zero-based).</summary>
     Public ReadOnly Registers(65535) As UShort
     Public ReadOnly SlaveID As Integer
+    ''' <summary>Each bank's settings (base+2 to base+89), by bank base and function.</summary>
+    Private ReadOnly KeptSettings As New Dictionary(Of Tuple(Of Integer, UShort), UShort())
     Private listener As TcpListener
 
     ''' <summary>
@@ -26,6 +31,7 @@ Public Class ModbusDevice
     ''' <summary>Sets the registers the data file names, and the others to 0.</summary>
     Public Sub Load(ByVal dataFile As String)
         Array.Clear(Registers, 0, Registers.Length)
+        KeptSettings.Clear()
         For Each line As String In File.ReadAllLines(dataFile)
             line = line.Split("#"c)(0).Trim()
             If line = "" Then Continue For
@@ -97,14 +103,14 @@ Public Class ModbusDevice
                     Next
                     Return reply.ToArray()
                 Case 6
-                    Registers(address) = CUShort(count)
+                    Store(address, CUShort(count))
                     Console.WriteLine("write {0}: {1}", address, CShort(If(count > 32767, count - 65536, count)))
                     Return request.Take(5).ToArray()
                 Case 16
                     If count < 1 Or count > 123 Or address + count > 65536 Or request.Length < 6 + 2 * count Then Return {CByte(functionCode Or &H80), 3}
                     Dim values As New List(Of String)
                     For i As Integer = 0 To count - 1
-                        Registers(address + i) = CUShort(request(6 + 2 * i) * 256 + request(7 + 2 * i))
+                        Store(address + i, CUShort(request(6 + 2 * i) * 256 + request(7 + 2 * i)))
                         values.Add(CShort(If(Registers(address + i) > 32767, Registers(address + i) - 65536, Registers(address + i))).ToString())
                     Next
                     Console.WriteLine("write {0}: {1}", address, String.Join(" ", values))
@@ -114,6 +120,18 @@ Public Class ModbusDevice
             End Select
         End SyncLock
     End Function
+
+    ''' <summary>Writes one register; a bank's function register first swaps the bank's settings.</summary>
+    Private Sub Store(ByVal address As Integer, ByVal value As UShort)
+        If address = 32900 Or address = 33000 Then
+            Dim settings(87) As UShort
+            Array.Copy(Registers, address + 2, settings, 0, 88)
+            KeptSettings(Tuple.Create(address, Registers(address))) = settings
+            If Not KeptSettings.TryGetValue(Tuple.Create(address, value), settings) Then settings = New UShort(87) {}
+            Array.Copy(settings, 0, Registers, address + 2, 88)
+        End If
+        Registers(address) = value
+    End Sub
 
     Private Shared Function ReadBytes(ByVal stream As Stream, ByVal count As Integer) As Byte()
         Dim buffer(count - 1) As Byte
