@@ -128,7 +128,7 @@ Partial Public Class SLX_CFG_IO
     Private Sub btnScanListRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScanListRemove.Click
         Dim c As Byte
 
-        If lstScanList.Items.Count > 0 Then
+        If lstScanList.Items.Count > 1 Then
             ' The list is reloaded only after the loop, so Items(c) stays valid throughout. A
             ' channel listed more than once gets one delete call per entry.
             For c = 0 To lstScanList.Items.Count - 1 Step 1
@@ -237,8 +237,8 @@ Partial Public Class SLX_CFG_IO
             End If
 
             ' Volts are stored as a count of Vresolution steps. CShort rounds to the nearest step,
-            ' with halves going to even.
-            bin = CShort(Volt / Vresolution)
+            ' with halves going to even; 5 V gives the top count, 4095.
+            bin = CShort(Math.Min(Volt / Vresolution, 4095))
             Analog_IO.Writte_Aout_Default(cboAout_Default.Text, bin)
             Load_Aout_Default()
 

@@ -613,9 +613,8 @@ Partial Public Class SLX_CFG_IO
                 GroupBox18.Enabled = True
             End If
 
-            If btnSDStartLog.Enabled = False Then
-                btnSDStartLog.Enabled = True
-            End If
+            ' While a card is in, the file size check decides Start Log and the size label.
+            RefreshFileSize()
 
 
             lblSDCardIn.Text = "SD Memory is IN"
@@ -649,6 +648,11 @@ Partial Public Class SLX_CFG_IO
     Private Sub TabPage6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage5.Leave
         'Stop sd timer thread if tab deselected
         tmrSD.Stop()
+    End Sub
+
+    Private Sub TabPage5_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage5.Enter
+        'Start sd timer again when the tab is shown, as the form's load does
+        If SDCard.SDCardFunction = True Then tmrSD.Start()
     End Sub
 
 End Class

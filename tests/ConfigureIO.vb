@@ -16,6 +16,21 @@ Public Class ConfigureIO
         Main.Close_Serial_Port()
     End Sub
 
+    ''' <summary>The public build hides the calibration and sampling groups on every opening.</summary>
+    <Fact>
+    Public Sub Engineering_groups_stay_hidden_when_the_window_opens_again()
+        Ui.Run(Sub()
+                   Open().Close()
+                   Main.ConfigureIOToolStripMenuItem.PerformClick()
+                   Dim window As SLX300.SLX_CFG_IO = App.SLX_CFG_IO
+                   For Each group As GroupBox In {window.gbAINCal, window.gbAOUTCal, window.gbSampleConfig}
+                       window.TabControl1.SelectedTab = CType(group.Parent, TabPage)
+                       Assert.False(group.Visible, group.Name)
+                   Next
+                   Close(window)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Analog_input_channel_configuration_reaches_the_module_and_the_list()
         Ui.Run(Sub()
@@ -38,7 +53,7 @@ Public Class ConfigureIO
     End Sub
 
     <Fact>
-    Public Sub Scan_list_adds_and_removes_channels_up_to_48()
+    Public Sub Scan_list_adds_and_removes_channels_keeping_1_to_48()
         Ui.Run(Sub()
                    Dim window As SLX300.SLX_CFG_IO = Open()
                    window.nudScanList.Value = 7
@@ -57,6 +72,12 @@ Public Class ConfigureIO
                    window.btnScanListAdd.PerformClick()
                    Assert.Equal({"Maximum number of channels in a scan list is 48. The limit has been reached"}, Messages)
                    Assert.Equal({255, 4178}, {Register(4912), Register(4913)})
+                   Close(window)
+                   window = Open(Sub() Array.Copy({5US, 255US}, 0, Ui.Device().Registers, 4864, 2))
+                   window.nudScanList.Value = 5
+                   window.btnScanListRemove.PerformClick()
+                   Assert.Equal("Mainimum number of channels in a scan list is 1.", Messages.Last())
+                   Assert.Equal({5, 255}, {Register(4864), Register(4865)})
                    Close(window)
                End Sub)
     End Sub
@@ -97,11 +118,11 @@ Public Class ConfigureIO
                    Dim window As SLX300.SLX_CFG_IO = Open()
                    window.TabControl1.SelectedTab = window.TabPage3
                    window.cboAout_Default.Text = "1"
-                   window.txtAoutDefault.Text = "2.5"
+                   window.txtAoutDefault.Text = "5"
                    window.btnSetAoutD.PerformClick()
                    window.txtAoutDefault.Text = "6"
                    window.btnSetAoutD.PerformClick()
-                   Assert.Equal(2048, Register(4369))
+                   Assert.Equal(4095, Register(4369))
                    Assert.Equal({"Invalid voltage setting. Limits are 0V to 5V. Correct and try again."}, Messages)
                    Close(window)
                End Sub)
@@ -172,6 +193,12 @@ Public Class ConfigureIO
                    Assert.Equal({1, "Stop Log"}, {Register(1040), window.btnSDStartLog.Text})
                    window.btnSDStartLog.PerformClick()
                    Assert.Equal({0, "Start Log"}, {Register(1040), window.btnSDStartLog.Text})
+                   Close(window)
+                   ' 1000 samples of 15 registers make 80 KB, more than the 60 KB free: the card poll leaves Start Log off.
+                   window = Open(Sub() Ui.Device().Registers(1033) = 1000)
+                   window.TabControl1.SelectedTab = window.TabPage5
+                   Raise(window, "tmrSD_Tick", window.tmrSD, EventArgs.Empty)
+                   Assert.Equal({False, "80 KB"}, {window.btnSDStartLog.Enabled, window.lblFileSize.Text})
                    Close(window)
                End Sub)
     End Sub
