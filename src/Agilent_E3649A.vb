@@ -83,7 +83,7 @@ PS_ERR:
         & vbCr & "E3649A PS Error = " & PWRE3649_Error() _
         & vbCr & "Error Description = " & Err.Description
         MsgBox(T_AG34980A.Error_Message, , "ERROR with E3649A Power Supply")
-        Return Result
+        Return False
 
     End Function
 

@@ -659,7 +659,7 @@ Module Analog_IO
         ' Chans needs Qty + 1 elements to hold the 255 terminator.
         Chans(Qty) = 255
         WriteMultipleRegisters(4864, Chans, Qty + 1)
-        Scan.List_Qty = 12
+        Scan.List_Qty = Qty
 
     End Sub
 

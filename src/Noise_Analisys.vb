@@ -7,6 +7,8 @@ Public Class Noise_Analisys
     Dim Increment As Single
     Dim Scn_List(48) As Short
     Dim Scn_Count As Short
+    ' Readings in the scan on display: the bars' total, whatever the quantity box holds since.
+    Dim Noise_Total As Short = 1
 
     Private Sub Noise_Analisys_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Program_Scan_List(Scn_List, Scn_Count)
@@ -121,6 +123,7 @@ Public Class Noise_Analisys
         Dim I As Short
         ' Num_Entries is the index of the last entry, not the number of entries.
         Num_Entries = 0
+        Noise_Total = Qty
         Noise_Counts(Num_Entries) = Data(0)
         Noise_Weight(Num_Entries) = 1
         For I = 1 To Qty - 1
@@ -157,7 +160,7 @@ Public Class Noise_Analisys
                 e.Graphics.DrawLine(Pens.White, 0, Horz_Divisor * I, Panel1.Size.Width, Horz_Divisor * I)
             End If
         Next
-        Max_Value = CShort(cboReadQty.Text)
+        Max_Value = Noise_Total
 
         If Num_Entries >= 0 Then
             ' Width is split into Num_Entries + 2 slots so bars are evenly spaced with a margin at

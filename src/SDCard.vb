@@ -108,12 +108,12 @@ Exit_Proc:
         Dim i As Int16
         Dim T(11) As Int16
 
-        For i = 0 To Len(FileName) - 1
+        For i = 0 To Math.Min(Len(FileName), 7) - 1
             T(i) = Asc(Mid(FileName, i + 1, 1))
         Next
         ' Appends four characters after the name. The first, 46, is the "." that ReadSDFileName
-        ' stops at. The name plus these four must fit the 11 registers sent, so it can be at most
-        ' 7 characters.
+        ' stops at. The name plus these four must fit the 11 registers sent, so only the first 7
+        ' characters of the name are sent.
         T(i) = 46
         T(i + 1) = 116
         T(i + 2) = 120

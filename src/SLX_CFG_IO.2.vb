@@ -360,8 +360,9 @@ Skip_0: 'Invalid
 
     ''' <summary>
     ''' Validates the "High" or "HighHigh" group and sets OutType and ChanOut as side effects for
-    ''' the caller to pack. Non-numeric text raises an error, and On Error turns it into the same
-    ''' message. Returns False once the user has been told.
+    ''' the caller to pack (a register output keeps the caller's 300 and 0). Non-numeric text raises
+    ''' an error, and On Error turns it into the same message. Returns False once the user has been
+    ''' told.
     ''' </summary>
     Private Function Check_Alarm_Limits(ByVal Type As String) As Boolean
 
@@ -385,7 +386,7 @@ Skip_0: 'Invalid
                 ' channels 0–7. Load_Analog_Alarm_Settings undoes this by treating values above 7
                 ' as analog.
                 ChanOut = CDbl(cboHHAOutChan.Text) + 8
-            Else
+            ElseIf rbHHADig.Checked = True Then
                 ChanOut = cboHHAOutChan.Text
             End If
         ElseIf Type = "High" Then
@@ -399,7 +400,7 @@ Skip_0: 'Invalid
             Enable(1) = rbHAAnlg.Checked
             If rbHAAnlg.Checked = True Then
                 ChanOut = CDbl(cboHAOutChan.Text) + 8
-            Else
+            ElseIf rbHADig.Checked = True Then
                 ChanOut = cboHAOutChan.Text
             End If
         End If
@@ -464,11 +465,9 @@ bad_limit:
             ChanOut = 0
         End If
 
-        If rbHAReg.Checked = False Then
-            ' A failed check leaves the subroutine before anything is written, so the module keeps
-            ' its previous alarm settings.
-            If Check_Alarm_Limits("High") = False Then Exit Sub
-        End If
+        ' A failed check leaves the subroutine before anything is written, so the module keeps
+        ' its previous alarm settings. A register output has its limits checked too.
+        If Check_Alarm_Limits("High") = False Then Exit Sub
 
         ' Trigger indexes 0 and 3 map to 1000, 1 and 4 to 2000, and all others to 3000.
         J = cboAlarmTrigger.SelectedIndex
@@ -503,11 +502,9 @@ bad_limit:
                 ChanOut = 0
             End If
 
-            If rbHHAReg.Checked = False Then
-                ' Failing here also skips the write, so the already validated High group is not
-                ' sent either.
-                If Check_Alarm_Limits("HighHigh") = False Then Exit Sub
-            End If
+            ' Failing here also skips the write, so the already validated High group is not
+            ' sent either.
+            If Check_Alarm_Limits("HighHigh") = False Then Exit Sub
             buffer(5) = OutType + ChanOut '2 byte
             buffer(6) = CDbl(txtAlarmHHLimit.Text) / Vresolution '2 byte
             buffer(7) = CDbl(txtAlarmLLLimit.Text) / Vresolution '2 byte

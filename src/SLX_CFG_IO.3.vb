@@ -660,7 +660,8 @@ Partial Public Class SLX_CFG_IO
         Dim Chan As Byte
 
         ' Only the local default is flipped here. It reaches the device when the defaults are
-        ' saved.
+        ' saved. The list is empty when no channel is an output or alarm.
+        If cboDigitalOutput.Text = "" Then MsgBox("Please select an OUTPUT channel and then click Toggle") : Exit Sub
         Chan = cboDigitalOutput.Text
         If Digital_Channel.Deflt(Chan) <> 0 Then
             Digital_Channel.Deflt(Chan) = 0

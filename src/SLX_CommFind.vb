@@ -135,9 +135,9 @@ Partial Public Class SLX_CommFind
         On Error GoTo ComErr
         Dim PortX As Integer
         Dim BaudX As Integer
-        ' With no ports, 100 / 0 gives Infinity, and the Integer conversion raises an error that
-        ' jumps to ComErr.
-        PortProgInterval = 100 / PortQty
+        ' With no ports, 100 \ 0 raises an error that jumps to ComErr. The step rounds down, so
+        ' the bar stays within 100 until the last port is tried.
+        PortProgInterval = 100 \ PortQty
         pgbPortNumber.Value = 0
         ' With one port, only the port currently selected in cboPortNumber is tried.
         If PortQty > 1 Then

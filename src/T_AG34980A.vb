@@ -128,7 +128,7 @@ errOpen:
     ''' When Read is False nothing is read back, and the result is the string "0". Any I/O error
     ''' returns "ERROR" in place of a reply.
     ''' </summary>
-    Public Function Writte_AG34980A(ByVal Command As String, ByVal Read As Boolean, ByVal Delay As UShort) As String
+    Public Function Writte_AG34980A(ByVal Command As String, ByVal Read As Boolean, ByVal Delay As Integer) As String
 
         On Error GoTo ErrorHandler
 
@@ -229,7 +229,7 @@ ErrorHandler:
                     Next
                     Cards_Array(I - 1) = "Slot " & I & ". DAC34951A Card"
                 ' Only a type field of 0 marks the slot vacant.
-                Case 0 : Cards_Array(I - 1) = "Slot " & I & ". Is Vacant."
+                Case "0" : Cards_Array(I - 1) = "Slot " & I & ". Is Vacant."
             End Select
 
         Next

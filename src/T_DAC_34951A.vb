@@ -9,7 +9,7 @@ Module T_DAC_34951A
     ''' </summary>
     Public Sub DAC34951A_RST(ByVal Card As UShort)
 
-        If DAC34951A(Card) > 0 Then
+        If DAC34951A(Card - 1) > 0 Then
             Dim Command As String = "SYST:CPON " & Card
             Writte_AG34980A(Command, False, Delay)
         End If
@@ -209,7 +209,7 @@ errorDAC34951A_WR:
                     Start_Chan += DAC34951A(Loop1 - 1) - 4 * (Loop1 - 1)
                     Loop1 = 9
                 End If
-            Else
+            ElseIf Loop1 = 8 Then
                 Flag = False
                 Return Flag
             End If

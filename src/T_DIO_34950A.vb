@@ -16,7 +16,7 @@ Module T_DIO_34950A
     Public Sub DIO34950A_RST(ByVal Card As UShort)
 
         ' SYST:CPON is sent only when the card's entry is nonzero. A zero entry sends nothing.
-        If DIO34950A(Card) > 0 Then
+        If DIO34950A(Card - 1) > 0 Then
             Writte_AG34980A("SYST:CPON " & CStr(Card), False, Delay)
         End If
 

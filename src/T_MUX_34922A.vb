@@ -6,23 +6,23 @@ Module T_MUX_34922A
     Public MUX34922A(7) As UInt16
     ' MUX34922A is an array that is used to relate the number of channels/card. The switch module will
     ' fill the array during its initialization with the slot values of the cards that contain a MUX34922A.
-    Dim Delay As UInt16 = 10    ' Delay is used to specify a delay in the program for the reading.
+    Dim Delay As Integer = 10    ' Delay is used to specify a delay in the program for the reading.
     ' When Qty = 1 the delay is fixed, otherwise it depends on the Delay_Interval.
     ' The PCL is equivalent to the Integration Time.
-    Dim Delay_Interval As UInt16 = 300 ' Delay_Interval is a variable that is used to specify the interval delay
+    Dim Delay_Interval As Integer = 300 ' Delay_Interval is a variable that is used to specify the interval delay
     ' depending on the type of reading performed on the switch module.
     Dim VDCset As Single = 10, VDCres As Single = 0.00001    ' VDCset and VDCres are used to set the range and resolution of the VDC
     Dim VDCDelay As UInt16 = 380          ' VDCDelay is used to specify the VDC conversion delay
     Dim FRQset As Single = 1000, FRQres As Single = 0.001    ' FRQset and FRQres are used to set the range and resolution of the Frequency
-    Dim FRQDelay As UInt16 = 380          ' FRQDelay is used to specify the FRQ conversion delay
+    Dim FRQDelay As Integer = 380          ' FRQDelay is used to specify the FRQ conversion delay
     Dim RESset As Single = 100000, RESres As Single = 0.1    ' RESset and RESres are used to set the range and resolution of the Resistance
     Dim RESDelay As UInt16 = 380          ' RESDelay is used to specify the RES conversion delay
 
     Public Sub MUX34922A_RST(ByVal Card As UInt16)
         Dim Ahsas As String
-        ' An entry of 0 means no 34922A was recorded for this index, so nothing is sent. An index
-        ' above 7 raises an error here.
-        If MUX34922A(Card) > 0 Then
+        ' Card is the position 1 to 8, kept in entry Card - 1. An entry of 0 means no 34922A was
+        ' recorded there, so nothing is sent. A position of 0 or above 8 raises an error here.
+        If MUX34922A(Card - 1) > 0 Then
             Ahsas = "SYST:CPON " & CStr(Card)
             Writte_AG34980A(Ahsas, False, Delay) ' Reset the 34922A switch module
         End If
@@ -325,7 +325,7 @@ L0:
                     ' Setting i past 8 ends the For loop after the first match.
                     i = 9 'Exit For i
                 End If
-            Else
+            ElseIf i = 8 Then
                 Extract_StartChan = False
                 GoTo L0
             End If

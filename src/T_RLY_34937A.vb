@@ -11,7 +11,7 @@ Module T_RLY_34937A
 
     Sub RLY34937A_RST(ByVal Card As UShort)
         Dim CmdStr As String
-        If RLY34937A(Card) > 0 Then
+        If RLY34937A(Card - 1) > 0 Then
             CmdStr = "SYST:CPON " & CStr(Card)
             T_AG34980A.Writte_AG34980A(CmdStr, False, Delay)
         End If
@@ -122,7 +122,7 @@ A37937_ERR:
         Dim T1, T2 As Boolean
 
         For Slot = 1 To 8
-            ' Returns False as soon as Start_Chan is above Slot*32 for the slot being tested.
+            ' Returns False only when Start_Chan is above 8*32, past the last slot.
             T1 = Start_Chan <= Slot * 32
             If T1 = True Then
                 T2 = RLY34937A(Slot - 1) >= (Slot * 1000)
@@ -133,7 +133,7 @@ A37937_ERR:
                     Start_Chan += (RLY34937A(Slot - 1) - (32 * (Slot - 1)))
                     Exit For
                 End If
-            Else
+            ElseIf Slot = 8 Then
                 Pass = False
                 Return Pass
             End If

@@ -522,8 +522,8 @@ Module Test_Commands
                 ByteStream(0) = Arg3
                 Result = "FAIL"
                 i = 0
-                ' Only ANALOG_IN is retried: up to 4 readings are taken while the result is out of
-                ' range. DIGITAL_ALL, COMM_FAIL_CNT and FIRMWARE need an exact string match with
+                ' A failed read and an ANALOG_IN reading out of range are retried: up to 4 reads in
+                ' all. DIGITAL_ALL, COMM_FAIL_CNT and FIRMWARE need an exact string match with
                 ' column 5.
                 While i < 4
                     If ISOLYNX_RD(Arg0, LoShrt, Read(0)) Then
@@ -546,6 +546,8 @@ Module Test_Commands
                             Result = "PASS"
                             i = 4
                         End If
+                    Else
+                        i = i + 1
                     End If
                 End While
 

@@ -78,6 +78,10 @@ Public Class ConfigureIO
                    window.btnScanListRemove.PerformClick()
                    Assert.Equal("Mainimum number of channels in a scan list is 1.", Messages.Last())
                    Assert.Equal({5, 255}, {Register(4864), Register(4865)})
+                   Add_Multiple_To_Scan_List({4S, 5S, 6S, 0S}, 3)
+                   window.nudScanList.Value = 9
+                   window.btnScanListAdd.PerformClick()
+                   Assert.Equal({4, 5, 6, 9, 255}, Enumerable.Range(4864, 5).Select(AddressOf Register))
                    Close(window)
                End Sub)
     End Sub
@@ -106,6 +110,13 @@ Public Class ConfigureIO
                    window.btnSetAlarm.PerformClick()
                    Assert.Equal({"Check the Limit & Default Output Entries and try again"}, Messages)
                    Assert.Equal(11203, Register(8194))
+                   window.rbHAReg.Checked = True
+                   window.txtAlarmHLimit.Text = "abc"
+                   window.btnSetAlarm.PerformClick()
+                   Assert.Equal({2, 11203}, {Messages.Count, Register(8194)})
+                   window.txtAlarmHLimit.Text = "4"
+                   window.btnSetAlarm.PerformClick()
+                   Assert.Equal({11300, 3277}, {Register(8194), Register(8210)})
                    window.btnAlarmReset.PerformClick()
                    Assert.Equal({0, 4095}, {Register(8194), Register(8210)})
                    Close(window)
@@ -155,6 +166,23 @@ Public Class ConfigureIO
 
     ''' <summary>View, change the module, Load: every register the configuration text covers is as it was.</summary>
     <Fact>
+    Public Sub Digital_output_default_toggles_an_output_channel()
+        Ui.Run(Sub()
+                   Dim window As SLX300.SLX_CFG_IO = Open()
+                   window.TabControl1.SelectedTab = window.TabPage1
+                   window.btnToggOut.PerformClick()
+                   window.btnSaveDIODefault.PerformClick()
+                   Assert.Equal({0, 0, 1}, Enumerable.Range(32820, 3).Select(AddressOf Register))
+                   Close(window)
+                   window = Open(Sub() Array.Copy(Enumerable.Repeat(1US, 8).ToArray(), 0, Ui.Device().Registers, 32810, 8))
+                   window.TabControl1.SelectedTab = window.TabPage1
+                   window.btnToggOut.PerformClick()
+                   Assert.Equal({"Please select an OUTPUT channel and then click Toggle"}, Messages)
+                   Close(window)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Configuration_loaded_back_restores_the_module()
         Ui.Run(Sub()
                    Dim blocks = {48, 5888, 5904, 5920, 5932, 8192, 8208, 8224, 8256, 8272, 8704, 8720, 8736, 8768, 8784}.Select(Function(start) {start, 12}).
@@ -189,6 +217,9 @@ Public Class ConfigureIO
                    Raise(window, "txtSDFile_KeyPress", window.txtSDFile, New KeyPressEventArgs("X"c))
                    Assert.Equal({"File Name can only be 7 characters long."}, Messages)
                    window.btnFileName.PerformClick()
+                   window.txtSDFile.Text = "LOGNAME12"
+                   window.btnFileName.PerformClick()
+                   Assert.Equal("LOGNAME.txt", String.Concat(Enumerable.Range(1000, 11).Select(Function(address) ChrW(Register(address)))))
                    window.btnSDStartLog.PerformClick()
                    Assert.Equal({1, "Stop Log"}, {Register(1040), window.btnSDStartLog.Text})
                    window.btnSDStartLog.PerformClick()

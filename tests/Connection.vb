@@ -77,4 +77,19 @@ Public Class Connection
                End Sub)
     End Sub
 
+    ''' <summary>Find Com over six ports (no serial device answers here) tries each one, the first in the list last.</summary>
+    <Fact>
+    Public Sub Port_finder_tries_every_port()
+        Ui.Run(Sub()
+                   Using finder As New SLX300.SLX_CommFind()
+                       finder.cboPortNumber.Items.AddRange({"none1", "none2", "none3", "none4", "none5", "none6"})
+                       finder.GetType().GetField("PortCount", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(finder, 6)
+                       finder.ckBaudRate.Checked = False
+                       finder.cboBaudRate.SelectedIndex = 6
+                       finder.ToolStripMenuStartScan.PerformClick()
+                       Assert.Equal({"Checking Port = none1", "SLX300 Not Found. Verify connections and Slave ID or expand your search and try again."}, {finder.Label1.Text, finder.TextBox1.Text})
+                   End Using
+               End Sub)
+    End Sub
+
 End Class
