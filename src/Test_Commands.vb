@@ -580,7 +580,6 @@ Module Test_Commands
                     If HiSngl <= Read_Back(0) And Read_Back(0) <= LoSngl Then
                         Result = "PASS"
                     End If
-                    Result = "PASS"
                 End If
 
             Case "MISCELANEOUS"

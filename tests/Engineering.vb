@@ -36,11 +36,13 @@ Public Class Engineering
         Ui.Run(Sub() Assert.True(MUX34922A_SET("FREQSET", 200, 200)))
     End Sub
 
-    ''' <summary>A board read that keeps failing ends the step as failed after four tries.</summary>
+    ''' <summary>A board read that keeps failing ends the step as failed after four tries; a reading outside the limits fails.</summary>
     <Fact>
-    Public Sub Test_step_gives_up_on_a_board_read_that_fails()
+    Public Sub Test_step_fails_a_board_read_that_fails_or_is_out_of_limits()
         Ui.Run(Sub()
                    Execute_Test_Command("1", "ISOLYNX_RD", "NONE", "0", "", "", "")
+                   Assert.Equal("FAIL", App.TestForm.txtResult.Text)
+                   Execute_Test_Command("2", "ISOLYNX_SF_RD", "FUNCT?", "0", "8", "8", "")
                    Assert.Equal("FAIL", App.TestForm.txtResult.Text)
                End Sub)
     End Sub
