@@ -168,7 +168,7 @@ Partial Public Class Main
         tsConnectStatus.Text = ConnectionSettings
         tsPollRate.Text = "Poll Rate: " & CStr(Poll_Rate) & " ms"
         txtFileEntry(CommLogFile, ConnectionSettings & ", " & tsPollRate.Text)
-        Cursor.Current = Cursors.UpArrow
+        Cursor.Current = Cursors.Default
     End Sub
 
     Sub Load_Board_Info()

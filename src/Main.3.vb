@@ -357,12 +357,13 @@ Partial Public Class Main
 
             Case Freq_Generator
                 StringTest = txtSetting1(Counter).Text
-                ' Accepts 1 to 100000 inclusive. Outside that range Frequency_Out keeps its
-                ' previous value, and the write below still runs.
+                ' Accepts 1 to 100000 inclusive. Outside that range the box and Frequency_Out
+                ' both take 10, and the write below still runs.
                 If StringTest >= 1 And StringTest <= 100000 Then
                     DIO_Counter(Counter).Frequency_Out = StringTest
                 Else
                     txtSetting1(Counter).Text = 10
+                    DIO_Counter(Counter).Frequency_Out = 10
                     MsgBox("Frequency value must be greater or equal to 1 and less than 100,000. " & "Please try again", MsgBoxStyle.Critical)
                 End If
 

@@ -103,10 +103,10 @@ Partial Public Class Main
         txtSetting3(Counter).Visible = True
         txtSetting4(Counter).Visible = True
 
-        ' Freq_Generator and PWM_Generator hide these buttons. Making them visible here is the
-        ' only step that brings them back.
-        btnClearReg_0.Visible = True 'set function
-        btnClearReg_1.Visible = True 'set function
+        ' Freq_Generator and PWM_Generator hide these buttons. Making this bank's one visible here
+        ' is the only step that brings it back.
+        If Counter = 0 Then btnClearReg_0.Visible = True 'set function
+        If Counter = 1 Then btnClearReg_1.Visible = True 'set function
 
         ' Counter Settings (right) 
         cboSetting1(Counter).Text = "" 'setting box - Counter

@@ -18,7 +18,7 @@ Partial Public Class Main
             End If
             If Temperature(Cnt) > 30.0 Then
                 lblTemp(Cnt).ForeColor = Color.Red
-            ElseIf Temperature(Cnt) > 0 And Temperature(Cnt) <= 30.0 Then
+            ElseIf Temperature(Cnt) >= 0 And Temperature(Cnt) <= 30.0 Then
                 lblTemp(Cnt).ForeColor = Color.DodgerBlue
             ElseIf Temperature(Cnt) < 0 Then
                 lblTemp(Cnt).ForeColor = Color.Blue
@@ -141,8 +141,10 @@ Partial Public Class Main
         Call Get_Output_DAC_Satus()
         If Analog_Output.Output_Burst_On Then
             btnOutputBurst.Text = "Stop Burst File"
+            btnOutputBurst.Image = My.Resources.gq_critical
         Else
             btnOutputBurst.Text = "Run Burst File"
+            btnOutputBurst.Image = My.Resources.Play
         End If
     End Sub
     Private Sub btnCloseTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

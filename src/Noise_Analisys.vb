@@ -56,7 +56,7 @@ Public Class Noise_Analisys
         Dim Qty As Short
         Set_Scan_Mode(Configuration)
         ' The scan list is reprogrammed unless it already holds only this channel.
-        If Scan.List_Qty > 1 Then
+        If Scan.List_Qty <> 1 Then
             Scan_Channel_Selected_Only(Chan)
         ElseIf Scan.List_Qty = 1 Then
             If Scan.Chan_List(0) <> Chan Then
@@ -178,6 +178,7 @@ Public Class Noise_Analisys
 
             Next
         End If
+        LightGreen_Pen.Dispose()
 
     End Sub
 

@@ -296,7 +296,7 @@ Skip_0: 'Invalid
         Calibrate_Analog_Input_Offset(nudAnalogInCal.Value, 0.05F)
         Load_Analog_In_Cal_Settings(nudAnalogInCal.Value)
 
-        Cursor.Current = Cursors.UpArrow
+        Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub Load_Analog_In_Cal_Settings(ByVal Chan As Short)
@@ -315,7 +315,7 @@ Skip_0: 'Invalid
         Calibrate_Analog_Input_Gain(nudAnalogInCal.Value, 4.9F)
         Load_Analog_In_Cal_Settings(nudAnalogInCal.Value)
 
-        Cursor.Current = Cursors.UpArrow
+        Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub btnResetMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetMax.Click

@@ -341,7 +341,7 @@ ERR_handler:
             If Len(ComPorts(i)) = 4 Then
                 Ports4(Count4) = ComPorts(i)
                 Count4 += 1
-            ElseIf Len(ComPorts(i)) = 5 Then
+            Else
                 Ports5(Count5) = ComPorts(i)
                 Count5 += 1
             End If
@@ -354,8 +354,8 @@ ERR_handler:
         Array.Copy(Ports5, Sorted5, Count5)
         Array.Sort(Sorted4)
         Array.Sort(Sorted5)
-        ' The 4-character names fill the front of ComPorts, and the 5-character names follow from
-        ' index Count4.
+        ' The 4-character names fill the front of ComPorts, and the other names follow from index
+        ' Count4.
         Array.Copy(Sorted4, ComPorts, Count4)
         Array.ConstrainedCopy(Sorted5, 0, ComPorts, Count4, Count5)
     End Sub

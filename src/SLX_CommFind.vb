@@ -219,7 +219,7 @@ ComErr:
                 ' The port is closed on success too, leaving it free for the main window to open.
                 Close_Comm()
                 Return True
-            Else : Return False
+            Else : Close_Comm() : Return False
 
             End If
         Else : Close_Comm() : Return False
@@ -421,13 +421,13 @@ ComErr:
         Dim PortAry As Integer
         Dim CommPortAryS As Integer
         Dim CommPortAryD As Integer
-        ' Four-character names such as COM3 and five-character names such as COM12 are sorted
+        ' Four-character names such as COM3 and longer names such as COM12 are sorted
         ' separately, so COM10, COM3, COM2 becomes COM2, COM3, COM10 instead of COM10 in front.
         For PortAry = 0 To (PortQty - 1)
             If Len(ComPorts(PortAry)) = 4 Then
                 TempCommPortsS(CommPortAryS) = ComPorts(PortAry)
                 CommPortAryS += 1
-            ElseIf Len(ComPorts(PortAry)) = 5 Then
+            Else
                 TempCommPortsD(CommPortAryD) = ComPorts(PortAry)
                 CommPortAryD += 1
             End If

@@ -68,7 +68,7 @@ Module SLX_LOGGING
         ' The count must be zero so that the first LogDataEntry writes the header row. The second
         ' call writes the first row of readings.
         LogDataCount = 0
-        txtFileEntry(LogFileName, "Starting Log File = '" & default_file & "'")
+        txtFileEntry(LogFileName, "Starting Log File = '" & LogFileName & "'")
         LogDataEntry()
         LogDataEntry()
         StartLogFileTxt = True

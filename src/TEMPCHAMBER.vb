@@ -102,6 +102,7 @@ CN_ERR:
         Dim i As Integer
         Dim EndTime As Double
 
+        Data_Updated = False                                ' set data updated flag to false
         If TempChamber_Port.IsOpen Then
             For i = 1 To Len(Command)
                 a(i - 1) = Asc(Mid(Command, i, 1))
@@ -109,7 +110,6 @@ CN_ERR:
             a(Len(Command)) = 13
             i = Len(Command)
             TempChamber_Port.Write(a, 0, Len(Command) + 1)  ' write command string
-            Data_Updated = False                            ' set data updated flag to false
             ' Timer counts seconds, so a 250 ms timeout sets the deadline 0.25 s ahead. The loop
             ' pumps UI messages while it waits.
             EndTime += DateAndTime.Timer + (Time_Out * 0.001)           ' set time for read timeout

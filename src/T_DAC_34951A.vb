@@ -192,8 +192,9 @@ errorDAC34951A_WR:
         Return False
     End Function
     ''' <summary>
-    ''' Maps a logical channel to the card's address using the first entry of DAC34951A that is at
-    ''' least 1000 times its slot number. It then trims Qty so the range ends at channel offset 4.
+    ''' Maps a logical channel to the card's address using the entry for its block of 4 channels,
+    ''' which must be at least 1000 times the block number, or it returns False. It then trims Qty
+    ''' so the range ends at channel offset 4.
     ''' For example, Start_Chan 3 with DAC34951A(0) = 1001 gives 1004, and Qty 3 is cut to 1.
     ''' </summary>
     Private Function Extract_StartChan(ByRef Start_Chan As UShort, ByRef Qty As UShort) As Boolean
@@ -208,6 +209,9 @@ errorDAC34951A_WR:
                 If DAC34951A(Loop1 - 1) >= 1000 * Loop1 Then
                     Start_Chan += DAC34951A(Loop1 - 1) - 4 * (Loop1 - 1)
                     Loop1 = 9
+                Else
+                    Flag = False
+                    Return Flag
                 End If
             ElseIf Loop1 = 8 Then
                 Flag = False

@@ -595,7 +595,7 @@ ErrHandler:
         Select Case Type
             Case "INPUT"
                 Do
-                    Result = InputBox(Value2, 0, "Isolynx 8B Test program")
+                    Result = InputBox(Value2, "Isolynx 8B Test program", 0)
                     ' Only prompts that start with "Input Analog" are checked against 0 to Value1,
                     ' and an invalid answer asks again. A negative or non-numeric answer fails in
                     ' CUShort and goes to ErrHandler.

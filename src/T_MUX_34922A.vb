@@ -318,12 +318,14 @@ L0:
         For i = 1 To 8
             If Start_Chan <= 70 * i Then
                 ' Only an entry of at least 1000 * i counts as a card for this block of 70
-                ' channels. Otherwise the search goes on to the next entry, and Start_Chan stays
-                ' as it is.
+                ' channels. A block with no card gives False.
                 If MUX34922A(i - 1) >= 1000 * i Then
                     Start_Chan = Start_Chan + (MUX34922A(i - 1) - 70 * (i - 1))
                     ' Setting i past 8 ends the For loop after the first match.
                     i = 9 'Exit For i
+                Else
+                    Extract_StartChan = False
+                    GoTo L0
                 End If
             ElseIf i = 8 Then
                 Extract_StartChan = False

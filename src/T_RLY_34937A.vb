@@ -122,16 +122,19 @@ A37937_ERR:
         Dim T1, T2 As Boolean
 
         For Slot = 1 To 8
-            ' Returns False only when Start_Chan is above 8*32, past the last slot.
+            ' Returns False when the slot that holds Start_Chan has no card, or when Start_Chan is
+            ' above 8*32, past the last slot.
             T1 = Start_Chan <= Slot * 32
             If T1 = True Then
                 T2 = RLY34937A(Slot - 1) >= (Slot * 1000)
                 If T2 Then
-                    ' Adds the entry less 32*(Slot-1) for the first slot whose entry is at least
-                    ' Slot*1000. Channel 5 with 1000 at index 0 becomes 1005. If no slot matches,
-                    ' Start_Chan is unchanged.
+                    ' Adds the entry less 32*(Slot-1) for the slot whose entry is at least
+                    ' Slot*1000. Channel 5 with 1000 at index 0 becomes 1005.
                     Start_Chan += (RLY34937A(Slot - 1) - (32 * (Slot - 1)))
                     Exit For
+                Else
+                    Pass = False
+                    Return Pass
                 End If
             ElseIf Slot = 8 Then
                 Pass = False

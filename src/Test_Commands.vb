@@ -57,7 +57,7 @@ Module Test_Commands
                 Next
             Next
         End If
-        Cursor.Current = Cursors.UpArrow
+        Cursor.Current = Cursors.Default
     End Sub
 
     Public Sub Search_Test_File()
@@ -128,10 +128,10 @@ Module Test_Commands
                 For i = 1 To 10
                     chr = Asc(Mid(SerialNo, i, 1))
                     If i <> 8 Then
-                        ' Accepts character codes 47 through 58 inclusive. When a character fails,
+                        ' Accepts the digits, codes 48 through 57. When a character fails,
                         ' the error is still shown in the confirmation prompt below rather than
                         ' forcing a retry.
-                        If (chr < 47) Or (chr > 58) Then
+                        If (chr < 48) Or (chr > 57) Then
                             MessageDisplay.MsgError = True
                             Serial_Number_Error = "Invalid Serial Number. Serial Number must be AAABBBC-DD, ABCD must be numbers."
                             Exit For

@@ -14,7 +14,7 @@ Public Class Engineering
                End Sub)
     End Sub
 
-    ''' <summary>Cards are reset by their position 1 to 8, and channels past the first card reach the card that holds them.</summary>
+    ''' <summary>Cards are reset by their position 1 to 8, channels past the first card reach the card that holds them, and a channel whose card is missing is refused.</summary>
     <Fact>
     Public Sub Switch_cards_are_reset_by_position_and_addressed_past_the_first_card()
         Ui.Run(Sub()
@@ -25,6 +25,11 @@ Public Class Engineering
                        Assert.True(DAC34951A_WR("OUTPUT", 5, 1, 1))
                        MUX34922A_RD("VDC", 75, 1, New Single(1) {})
                        Assert.Contains("Start Channel = 2005", Messages.First())
+                       Messages.Clear()
+                       Assert.False(RLY34937A_WR("OPEN", 5, 1))
+                       Assert.False(DAC34951A_WR("OUTPUT", 3, 1, 1))
+                       Assert.False(MUX34922A_RD("VDC", 5, 1, New Single(1) {}))
+                       Assert.Empty(Messages)
                    Finally
                        MUX34922A(1) = 0 : RLY34937A(1) = 0 : DAC34951A(1) = 0
                    End Try
