@@ -362,11 +362,7 @@ Partial Public Class SLX_CFG_IO
         Load_Comm_Settings()
         Load_SDCard_Settings()
         ' The public build hides the engineering groups on every opening, not only the first.
-        If PublicVers = True Then
-            gbAINCal.Visible = False
-            gbAOUTCal.Visible = False
-            gbSampleConfig.Visible = False
-        End If
+        If PublicVers = True Then Public_Version()
     End Sub
 
     Private Sub SLX_CFG_IO_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

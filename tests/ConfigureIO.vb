@@ -164,7 +164,6 @@ Public Class ConfigureIO
                End Sub)
     End Sub
 
-    ''' <summary>View, change the module, Load: every register the configuration text covers is as it was.</summary>
     <Fact>
     Public Sub Digital_output_default_toggles_an_output_channel()
         Ui.Run(Sub()
@@ -182,6 +181,7 @@ Public Class ConfigureIO
                End Sub)
     End Sub
 
+    ''' <summary>View, change the module, Load: every register the configuration text covers is as it was.</summary>
     <Fact>
     Public Sub Configuration_loaded_back_restores_the_module()
         Ui.Run(Sub()
