@@ -17,7 +17,7 @@ Imports Excel = Microsoft.Office.Interop.Excel    'Add reference: project->add r
 Partial Public Class SLX_CFG_IO
     Inherits System.Windows.Forms.Form
 
-#Region "Cbi Analog IN"
+#Region "Analog In Sample Rate and Scan List"
 
     Private Sub cbSampleRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSampleRate.SelectedIndexChanged
 

@@ -5,7 +5,7 @@ Imports NationalInstruments.UI
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-#Region " Digital IO - Section 6 Digital IO Total "
+#Region " Digital IO Special Functions "
 
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     ' This function updates the Program name for the GroupBox above each set
