@@ -157,7 +157,7 @@ Module Analog_IO
     Public Sub Read_Analog_Out_SlopeIntercept(ByVal Chan As Short)
         Dim Good As Boolean
         'Read Slope
-        Good = ReadRegisters(4384 + (Chan * 2), ReadData, 2)
+        Good = ReadRegisters(A_Out_Slope_Addr + (Chan * 2), ReadData, 2)
         If Good Then
             ' The slope is stored scaled by 10000 (9876 reads as 0.9876) and the intercept by 10
             ' (25 reads as 2.5).
@@ -165,7 +165,7 @@ Module Analog_IO
             Analog_Output.m_1(Chan) = ReadData(1) / 10000
         End If
         'Read Intercept
-        Good = ReadRegisters(4400 + (Chan * 2), ReadData, 2)
+        Good = ReadRegisters(A_Out_Intercept_Addr + (Chan * 2), ReadData, 2)
         If Good Then
             Analog_Output.b_0(Chan) = ReadData(0) / 10
             Analog_Output.b_1(Chan) = ReadData(1) / 10
@@ -178,16 +178,16 @@ Module Analog_IO
         ' overflows.
         Data(0) = Analog_Output.m_0(Chan) * 10000
         Data(1) = Analog_Output.m_1(Chan) * 10000
-        WriteMultipleRegisters(4384 + (Chan * 2), Data, 2)
+        WriteMultipleRegisters(A_Out_Slope_Addr + (Chan * 2), Data, 2)
         Data(0) = Analog_Output.b_0(Chan) * 10
         Data(1) = Analog_Output.b_1(Chan) * 10
-        WriteMultipleRegisters(4400 + (Chan * 2), Data, 2)
+        WriteMultipleRegisters(A_Out_Intercept_Addr + (Chan * 2), Data, 2)
     End Sub
 
     Public Sub Read_Analog_Outputs()
         Dim Good As Boolean
         Dim Count As Short
-        Good = ReadRegisters(4352, ReadData, 4)
+        Good = ReadRegisters(A_Out_Addr, ReadData, 4)
         If Good Then
             For Count = 0 To 3
                 Analog_Output.Counts(Count) = ReadData(Count)
@@ -199,7 +199,7 @@ Module Analog_IO
     Public Sub Read_Aout_Default()
         Dim Good As Boolean
         Dim Chan As Short
-        Good = ReadRegisters(4368, ReadData, 4)
+        Good = ReadRegisters(A_Out_Default_Addr, ReadData, 4)
         If Good Then
             For Chan = 0 To 3
                 Analog_Output.OutDefault(Chan) = ReadData(Chan)
@@ -208,13 +208,13 @@ Module Analog_IO
     End Sub
 
     Public Sub Writte_Aout_Default(ByVal Chan As Byte, ByVal Value As Short)
-        Call WriteSingleRegister(4368 + Chan, Value)
+        Call WriteSingleRegister(A_Out_Default_Addr + Chan, Value)
     End Sub
 
     'Procedure to write to analog outputs
     Public Sub Write_Analog_Output(ByVal Chan As Byte, ByVal Counts As Short)
 
-        Call WriteSingleRegister(4352 + Chan, Counts)
+        Call WriteSingleRegister(A_Out_Addr + Chan, Counts)
 
     End Sub
 
@@ -231,13 +231,13 @@ Module Analog_IO
     'Procedure to Turn on/off the DAC outputs
     Public Sub Output_DAC_Burst(ByVal On_Off As Short)
 
-        Call WriteSingleRegister(4608, On_Off)
+        Call WriteSingleRegister(A_Out_Burst_OnOff_Addr, On_Off)
 
     End Sub
 
     'Procedure to get the status of the DAC outputs
     Public Sub Get_Output_DAC_Satus()
-        If ReadRegisters(4608, ReadData, 1) Then
+        If ReadRegisters(A_Out_Burst_OnOff_Addr, ReadData, 1) Then
             ' Any nonzero register value reads as on.
             Analog_Output.Output_Burst_On = ReadData(0)
         End If
@@ -246,11 +246,11 @@ Module Analog_IO
 
     'Procedure to set the interval of the DAC outputs
     Public Sub Output_DAC_Interval_Set(ByVal Value As Short)
-        Call WriteSingleRegister(4416, Value)
+        Call WriteSingleRegister(A_Out_Interval_Addr, Value)
     End Sub
 
     Public Sub Output_DAC_Interval_Read()
-        If ReadRegisters(4416, ReadData, 1) Then
+        If ReadRegisters(A_Out_Interval_Addr, ReadData, 1) Then
             Analog_Output.Interval = ReadData(0)
         End If
     End Sub
@@ -266,7 +266,7 @@ Module Analog_IO
         Dim Quotient As Short
         Dim Good As Boolean
 
-        Good = ReadRegisters(8192, ReadData, 92)
+        Good = ReadRegisters(Alarm_HighLow_Config_Addr, ReadData, 92)
 
         If Good Then
             For Chan = 0 To 11
@@ -316,7 +316,7 @@ Module Analog_IO
 
         End If
 
-        Good = ReadRegisters(8704, ReadData, 92)
+        Good = ReadRegisters(Alarm_HHLL_Config_Addr, ReadData, 92)
         If Good Then
             For Chan = 0 To 11
                 'Read Alarm Output
@@ -352,7 +352,7 @@ Module Analog_IO
         Dim Chan As Short
         Dim dTemp As Short
         Dim Good As Boolean
-        Good = ReadRegisters(8240, ReadData, 2)
+        Good = ReadRegisters(Alarm_Stat_HL_Addr, ReadData, 2)
         If Good Then
             dTemp = ReadData(0)
             For Chan = 0 To 11
@@ -382,7 +382,7 @@ Module Analog_IO
     Public Sub Clear_Latched_Alarm(ByVal Chan As Short)
         Dim Data(2) As Short
         ' Writes zero to both status words that Read_Alarm_Status reads, at 8240 and 8241.
-        WriteMultipleRegisters(8240, Data, 2)
+        WriteMultipleRegisters(Alarm_Clr_Latched_Addr, Data, 2)
     End Sub
 
     'Write Alarm Settings
@@ -390,28 +390,28 @@ Module Analog_IO
         ' Limits needs 10 entries in this order: packed mode word, high, low, high DB, low DB,
         ' second output word, high-high, low-low, high-high DB, low-low DB. The addresses match
         ' the blocks Read_Alarm_Settings decodes.
-        WriteSingleRegister(8192 + Chan, Limits(0))
-        WriteSingleRegister(8208 + Chan, Limits(1))
-        WriteSingleRegister(8224 + Chan, Limits(2))
-        WriteSingleRegister(8256 + Chan, Limits(3))
-        WriteSingleRegister(8272 + Chan, Limits(4))
-        WriteSingleRegister(8704 + Chan, Limits(5))
-        WriteSingleRegister(8720 + Chan, Limits(6))
-        WriteSingleRegister(8736 + Chan, Limits(7))
-        WriteSingleRegister(8768 + Chan, Limits(8))
-        WriteSingleRegister(8784 + Chan, Limits(9))
+        WriteSingleRegister(Alarm_HighLow_Config_Addr + Chan, Limits(0))
+        WriteSingleRegister(Alarm_H_Lim_Addr + Chan, Limits(1))
+        WriteSingleRegister(Alarm_L_Lim_Addr + Chan, Limits(2))
+        WriteSingleRegister(Alarm_HDB_Addr + Chan, Limits(3))
+        WriteSingleRegister(Alarm_LDB_Addr + Chan, Limits(4))
+        WriteSingleRegister(Alarm_HHLL_Config_Addr + Chan, Limits(5))
+        WriteSingleRegister(Alarm_HH_Lim_Addr + Chan, Limits(6))
+        WriteSingleRegister(Alarm_LL_Lim_Addr + Chan, Limits(7))
+        WriteSingleRegister(Alarm_HHDB_Addr + Chan, Limits(8))
+        WriteSingleRegister(Alarm_LLDB_Addr + Chan, Limits(9))
     End Sub
 
     'Clear Max Values
     Public Sub Reset_Analog_Max()
         Dim Data(12) As Short
-        WriteMultipleRegisters(24, Data, 12)
+        WriteMultipleRegisters(Ain_Max_Addr, Data, 12)
     End Sub
 
     'Clear Average Values
     Public Sub Reset_Analog_Agv()
         Dim Data(12) As Short
-        WriteMultipleRegisters(36, Data, 12)
+        WriteMultipleRegisters(Ain_Avg_Addr, Data, 12)
     End Sub
 
     'Clear Min Values
@@ -422,14 +422,14 @@ Module Analog_IO
             ' 4096 starts above any 12-bit count, so the first new sample becomes the minimum.
             Data(Chan) = 4096
         Next
-        WriteMultipleRegisters(12, Data, 12)
+        WriteMultipleRegisters(Ain_Min_Addr, Data, 12)
     End Sub
 
     Public Sub Set_Scan_Mode(ByVal Mode As Short)
 
         Scan_Mode = Mode
 
-        WriteSingleRegister(4612, Mode)
+        WriteSingleRegister(Scan_Mode_Addr, Mode)
 
         If Mode = Buffer Then
 
@@ -465,7 +465,7 @@ Module Analog_IO
                 pQty = Qty
                 Qty = 0
             End If
-            Good = ReadRegisters(256, ReadData, pQty)
+            Good = ReadRegisters(Ain_Buffer_Addr, ReadData, pQty)
             If Good Then
                 For D = 0 To pQty - 1
                     Data(S) = ReadData(D)
@@ -568,14 +568,14 @@ Module Analog_IO
 
         Analog_In(Chan).Avg_Weight = Weight
 
-        Call WriteSingleRegister(48 + Chan, Weight)
+        Call WriteSingleRegister(Ain_Avg_Wt_Addr + Chan, Weight)
 
     End Sub
 
     Public Sub Get_Avg_Weight()
         Dim Chan As Short
         Dim Good As Boolean
-        Good = ReadRegisters(48, ReadData, 12)
+        Good = ReadRegisters(Ain_Avg_Wt_Addr, ReadData, 12)
         If Good Then
             For Chan = 0 To 11
                 Analog_In(Chan).Avg_Weight = ReadData(Chan)
@@ -585,17 +585,17 @@ Module Analog_IO
     End Sub
 
     Public Sub Set_Ain_Gain_Cal_Setting(ByVal Chan As Short, ByVal Value As Short)
-        Call WriteSingleRegister(5392 + Chan, Value)
+        Call WriteSingleRegister(Gain_Cal_Addr + Chan, Value)
     End Sub
 
     Public Sub Set_Ain_Offset_Cal_Setting(ByVal Chan As Short, ByVal Value As Short)
-        Call WriteSingleRegister(5376 + Chan, Value)
+        Call WriteSingleRegister(Offset_Cal_Addr + Chan, Value)
     End Sub
 
     Public Sub Get_Ain_Gain_Cal_Setting(ByVal Chan As Short)
         Dim Good As Boolean
         Scan.Channel = Chan
-        Good = ReadRegisters(5392 + Chan, ReadData, 1)
+        Good = ReadRegisters(Gain_Cal_Addr + Chan, ReadData, 1)
 
         If Good Then
             Analog_In(Chan).Gain_Setting = ReadData(0)
@@ -606,7 +606,7 @@ Module Analog_IO
     Public Sub Get_Ain_Offset_Cal_Setting(ByVal Chan As Short)
         Dim Good As Boolean
         Scan.Channel = Chan
-        Good = ReadRegisters(5376 + Chan, ReadData, 1)
+        Good = ReadRegisters(Offset_Cal_Addr + Chan, ReadData, 1)
 
         If Good Then
             Analog_In(Chan).Offset_Setting = ReadData(0)
@@ -617,7 +617,7 @@ Module Analog_IO
     Public Sub Get_Analog_Scan_List()
         Dim Counts As Short
         Dim Good As Boolean
-        Good = ReadRegisters(4864, ReadData, 49)
+        Good = ReadRegisters(Scan_List_Addr, ReadData, 49)
         If Good Then
             Scan.List_Qty = 0
             For Counts = 0 To 49
@@ -650,7 +650,7 @@ Module Analog_IO
         Data(1) = 255
         ' Writes the channel at the current end with 255 after it, so the terminator moves one
         ' slot. List_Qty must match the module's list.
-        WriteMultipleRegisters(4864 + Scan.List_Qty, Data, 2)
+        WriteMultipleRegisters(Scan_List_Addr + Scan.List_Qty, Data, 2)
         Scan.List_Qty += 1
 
     End Sub
@@ -658,7 +658,7 @@ Module Analog_IO
     Public Sub Add_Multiple_To_Scan_List(ByRef Chans() As Short, ByVal Qty As Short)
         ' Chans needs Qty + 1 elements to hold the 255 terminator.
         Chans(Qty) = 255
-        WriteMultipleRegisters(4864, Chans, Qty + 1)
+        WriteMultipleRegisters(Scan_List_Addr, Chans, Qty + 1)
         Scan.List_Qty = Qty
 
     End Sub
@@ -689,7 +689,7 @@ Module Analog_IO
         Data(Ch_Qty - 1) = 255
         Scan.List_Qty -= 1
 
-        WriteMultipleRegisters(4864, Data, Ch_Qty)
+        WriteMultipleRegisters(Scan_List_Addr, Data, Ch_Qty)
 
     End Sub
 
@@ -699,7 +699,7 @@ Module Analog_IO
 
         Data(0) = Chan
         Data(1) = 255
-        WriteMultipleRegisters(4864, Data, 2)
+        WriteMultipleRegisters(Scan_List_Addr, Data, 2)
 
         Get_Analog_Scan_List()
 
@@ -711,7 +711,7 @@ Module Analog_IO
         ' Channels needs Count + 1 elements for the 255 terminator. The list is read back so
         ' List_Qty matches the module.
         Channels(Count) = 255
-        WriteMultipleRegisters(4864, Channels, CShort(Count + 1))
+        WriteMultipleRegisters(Scan_List_Addr, Channels, CShort(Count + 1))
 
         'Get the Scan List
         Get_Analog_Scan_List()
@@ -720,16 +720,16 @@ Module Analog_IO
 
     Public Sub Set_Sample_Rate(ByVal Rate As Short)
         AIN_Sample_Rate = Rate
-        Call WriteSingleRegister(4913, Rate)
+        Call WriteSingleRegister(Sample_Rate_Addr, Rate)
     End Sub
 
     Public Sub Set_Sample_Size(ByVal Size As Short)
         AIN_Sample_Size = Size
-        Call WriteSingleRegister(4914, AIN_Sample_Size)
+        Call WriteSingleRegister(Sample_Size_Addr, AIN_Sample_Size)
     End Sub
 
     Public Sub Get_Sample_Config()
-        If ReadRegisters(4913, ReadData, 3) Then
+        If ReadRegisters(Sample_Rate_Addr, ReadData, 3) Then
             AIN_Sample_Rate = ReadData(0)
             AIN_Sample_Size = ReadData(1)
             AIN_Sample_Percent = ReadData(2)
@@ -739,7 +739,7 @@ Module Analog_IO
     Public Sub Read_Temperature()
         Dim Chan As Short
 
-        If ReadRegisters(5632, ReadData, 3) Then
+        If ReadRegisters(Temp_Addr, ReadData, 3) Then
             For Chan = 0 To 2
                 ' 0.0625 per count, so 400 reads as 25.0.
                 Temperature(Chan) = (ReadData(Chan) * 0.0625)
@@ -751,7 +751,7 @@ Module Analog_IO
     Public Sub Get_CJC_Config()
         Dim Chan As Short
         'Read in 120 register or less
-        If ReadRegisters(5888, ReadData, 56) Then
+        If ReadRegisters(CJC_Enable_Addr, ReadData, 56) Then
             For Chan = 0 To 11
                 Analog_In(Chan).CJC_Enable = ReadData(Chan)
                 Analog_In(Chan).CJC_Type = ReadData(Chan + 16)
@@ -770,20 +770,20 @@ Module Analog_IO
 
         ' Enable, type and start are blocks of 16 from 5888, but end temperatures start 12 after
         ' the start block, at 5932. This matches the offsets Get_CJC_Config reads.
-        WriteSingleRegister(5888 + Chan, Analog_In(Chan).CJC_Enable)
-        WriteSingleRegister(5904 + Chan, Analog_In(Chan).CJC_Type)
-        WriteSingleRegister(5920 + Chan, Analog_In(Chan).Start_Temp)
-        WriteSingleRegister(5932 + Chan, Analog_In(Chan).End_Temp)
+        WriteSingleRegister(CJC_Enable_Addr + Chan, Analog_In(Chan).CJC_Enable)
+        WriteSingleRegister(CJC_Type_Addr + Chan, Analog_In(Chan).CJC_Type)
+        WriteSingleRegister(CJC_StartTemp_Addr + Chan, Analog_In(Chan).Start_Temp)
+        WriteSingleRegister(CJC_EndTemp_Addr + Chan, Analog_In(Chan).End_Temp)
 
     End Sub
 
     'Save analog type
     Public Sub Save_Analog_Settings(ByVal Type As Short)
-        Call WriteSingleRegister(8448, Type)
+        Call WriteSingleRegister(Analog_SaveAll_Addr, Type)
     End Sub
 
     Public Sub Reset_Analog(ByVal Type As Short)
-        Call WriteSingleRegister(8960, Type)
+        Call WriteSingleRegister(Reset_Addr, Type)
     End Sub
 
     Public Sub Get_Max_Min_Ave(ByVal Data_Qty As Short, ByRef Data_Incoming() As Short, ByVal Ch As Short)
@@ -846,7 +846,7 @@ Module Analog_IO
                 DAC_Data(Count) = DAC_Counts
                 Count += 1
                 If (Count = 10) Then
-                    WriteMultipleRegisters((4432 + ((Channel - 2) * 16)), DAC_Data, 10)
+                    WriteMultipleRegisters((A_Out_Burst_Data + ((Channel - 2) * 16)), DAC_Data, 10)
                     Count = 0
                 End If
                 I += 1
@@ -856,7 +856,7 @@ Module Analog_IO
             ' The terminating value is sent after the leftover samples as the end marker. Example:
             ' 23 values go out as 10, 10, then 3 plus the marker.
             DAC_Data(Count) = DAC_Counts
-            WriteMultipleRegisters((4432 + ((Channel - 2) * 16)), DAC_Data, Count + 1)
+            WriteMultipleRegisters((A_Out_Burst_Data + ((Channel - 2) * 16)), DAC_Data, Count + 1)
 
         Next Channel
 

@@ -44,8 +44,8 @@ Module Class1
         'Program Arrays based on number of counters/DIO/analog inputs that will not change (to keep code simple).
         DIO_Counter(0) = DIO_Counter_0
         DIO_Counter(1) = DIO_Counter_1
-        DIO_Counter_Base(0) = &H8084
-        DIO_Counter_Base(1) = &H80E8
+        DIO_Counter_Base(0) = DIO_Counter0_Base
+        DIO_Counter_Base(1) = DIO_Counter1_Base
 
         'Labels that describe the change of counter functions
         lblcboSetting1(0) = Main.Label17 'These 2 labels are public in class1.vb so that other forms can reference them

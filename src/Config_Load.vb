@@ -36,19 +36,19 @@ Module Config_Load
                     Temp_Array(Index) = Get_Value(Data, Ptr)
                 Next
                 If Line = 0 Then
-                    WriteMultipleRegisters(48, Temp_Array, 12)
+                    WriteMultipleRegisters(Ain_Avg_Wt_Addr, Temp_Array, 12)
                 ElseIf Line < 4 Then
-                    WriteMultipleRegisters(5888 + (Line - 1) * 16, Temp_Array, 12)
+                    WriteMultipleRegisters(CJC_Enable_Addr + (Line - 1) * 16, Temp_Array, 12)
                 ElseIf Line = 4 Then
-                    WriteMultipleRegisters(5932, Temp_Array, 12)
+                    WriteMultipleRegisters(CJC_EndTemp_Addr, Temp_Array, 12)
                 ElseIf Line < 8 Then
-                    WriteMultipleRegisters(8192 + (Line * 16 - 80), Temp_Array, 12)
+                    WriteMultipleRegisters(Alarm_HighLow_Config_Addr + (Line * 16 - 80), Temp_Array, 12)
                 ElseIf Line < 10 Then
-                    WriteMultipleRegisters(8256 + (Line * 16 - 128), Temp_Array, 12)
+                    WriteMultipleRegisters(Alarm_HDB_Addr + (Line * 16 - 128), Temp_Array, 12)
                 ElseIf Line < 13 Then
-                    WriteMultipleRegisters(8704 + (Line * 16 - 160), Temp_Array, 12)
+                    WriteMultipleRegisters(Alarm_HHLL_Config_Addr + (Line * 16 - 160), Temp_Array, 12)
                 ElseIf Line <= 14 Then
-                    WriteMultipleRegisters(8768 + (Line * 16 - 208), Temp_Array, 12)
+                    WriteMultipleRegisters(Alarm_HHDB_Addr + (Line * 16 - 208), Temp_Array, 12)
                 End If
 
                 'CFG list maps as follows: 0=ALARM,1=OUT,20-27=DIO_1 to DIO_8, 43-50=A-IN 1 to 8 ,255 is end of layout
@@ -60,7 +60,7 @@ Module Config_Load
                         ' Only the first two values are sent here, before the list itself. They
                         ' match the sample rate and sample size that Get_Config writes first on
                         ' the AINBRST line.
-                        WriteMultipleRegisters(4913, Temp_Array, 2)
+                        WriteMultipleRegisters(Sample_Rate_Addr, Temp_Array, 2)
                         ' The third value is the number of scan items. It is kept at index 49,
                         ' past the highest channel slot (47), so the channel values that follow
                         ' never overwrite it.
@@ -82,7 +82,7 @@ Module Config_Load
                 ' 4864.
                 If Temp_Array(49) >= 0 AndAlso Temp_Array(49) <= 48 Then
                     Temp_Array(Temp_Array(49)) = 255
-                    WriteMultipleRegisters(4864, Temp_Array, Temp_Array(49) + 1)
+                    WriteMultipleRegisters(Scan_List_Addr, Temp_Array, Temp_Array(49) + 1)
                 End If
             Case 16 ' ai Read Start up options
                 For Index = 0 To 4
@@ -90,17 +90,17 @@ Module Config_Load
                 Next
                 ' Five values are read. The first four go to a block at 4368 and the fifth to a
                 ' separate register.
-                WriteMultipleRegisters(4368, Temp_Array, 4)
-                WriteSingleRegister(4416, Temp_Array(4))
+                WriteMultipleRegisters(A_Out_Default_Addr, Temp_Array, 4)
+                WriteSingleRegister(A_Out_Interval_Addr, Temp_Array(4))
 
             Case 17 To 18 'Trig1 Trig2
                 For Index = 0 To 7
                     Temp_Array(Index) = Get_Value(Data, Ptr)
                 Next
                 If Line = 17 Then
-                    WriteMultipleRegisters(32810, Temp_Array, 8)
+                    WriteMultipleRegisters(DIO_Config_Addr, Temp_Array, 8)
                 Else
-                    WriteMultipleRegisters(32820, Temp_Array, 8)
+                    WriteMultipleRegisters(DIO_Default_Addr, Temp_Array, 8)
                 End If
 
             Case 19 To 32 ' Digital I/O

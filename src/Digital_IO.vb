@@ -76,17 +76,17 @@ Module Digital_IO
     Public PWM_Generator As Byte = 6
     Public One_Shot As Byte = 7
     Public Sub Reset_Digital(ByVal Value As Short)
-        Call WriteSingleRegister(&H8001, Value)
+        Call WriteSingleRegister(DIO_Reset_Addr, Value)
     End Sub
     Public Sub Get_DIO_Status()
-        If ReadRegisters(32800, ReadData, 8) Then
+        If ReadRegisters(DIO_Base, ReadData, 8) Then
             For x As Short = 0 To 7
                 Digital_Channel.Status(x) = ReadData(x)
             Next x
         End If
     End Sub
     Public Sub Get_DIO_Config()
-        If ReadRegisters(32810, ReadData, 8) Then
+        If ReadRegisters(DIO_Config_Addr, ReadData, 8) Then
             For x As Short = 0 To 7
                 Digital_Channel.Configuration(x) = ReadData(x)
             Next x
@@ -94,10 +94,10 @@ Module Digital_IO
     End Sub
     Public Sub Configure_Digital_Channel(ByVal Chan As Byte, ByVal Config As Byte)
         ' Chan must be 0..7, or the write lands in the next block.
-        Call WriteSingleRegister(32810 + Chan, Config)
+        Call WriteSingleRegister(DIO_Config_Addr + Chan, Config)
     End Sub
     Public Sub Get_DIO_Default()
-        If ReadRegisters(32820, ReadData, 8) Then
+        If ReadRegisters(DIO_Default_Addr, ReadData, 8) Then
             For x As Short = 0 To 7
                 Digital_Channel.Deflt(x) = ReadData(x)
             Next x
@@ -109,14 +109,14 @@ Module Digital_IO
         For x As Byte = 0 To 7
             data(x) = Digital_Channel.Deflt(x)
         Next
-        Call WriteMultipleRegisters(32820, data, 8)
+        Call WriteMultipleRegisters(DIO_Default_Addr, data, 8)
     End Sub
 
     Public Sub Configure_Digital_Default(ByVal Chan As Short, ByVal Dft As Short)
-        Call WriteSingleRegister(32820 + Chan, Dft)
+        Call WriteSingleRegister(DIO_Default_Addr + Chan, Dft)
     End Sub
     Public Sub Set_Digital_Output(ByVal Chan As Short, ByVal Setting As Short)
-        Call WriteSingleRegister(32800 + Chan, Setting)
+        Call WriteSingleRegister(DIO_Base + Chan, Setting)
     End Sub
     Public Sub DIO_Function_Select(ByVal Counter As Short, ByVal Funct As Short)
         Call WriteSingleRegister(DIO_Counter_Base(Counter), Funct)
@@ -127,7 +127,7 @@ Module Digital_IO
     Public Sub DIO_Configuration_Save()
         ' Writing 1 to 32890 is the request DIO_Configuration_Save makes. The channel blocks
         ' themselves stop at 32827.
-        Call WriteSingleRegister(32890, 1)
+        Call WriteSingleRegister(DIO_Save_Addr, 1)
     End Sub
     Public Sub Get_Counter_Config(ByVal Counter As Byte)
         Command_Type = 20
@@ -502,7 +502,7 @@ Module Digital_IO
     Public Sub Save_DIO_Alarm_Settings(ByVal Counter As Byte)
         ' The save register sits at the counter base + 90 and takes 1, like 32890 for the channel
         ' settings.
-        Dim Base As UShort = DIO_Counter_Base(Counter) + 90
+        Dim Base As UShort = DIO_Counter_Base(Counter) + Save_Address
         Call WriteSingleRegister(Base, 1)
     End Sub
     Public Sub WriteSerialNumber(ByVal Serial As String)
@@ -513,7 +513,7 @@ Module Digital_IO
             For x As Short = 0 To 9
                 data(x) = Asc(Mid(Serial, x + 1, 1))
             Next x
-            Call WriteMultipleRegisters(33338, data, 10)
+            Call WriteMultipleRegisters(SerialNumberAddr, data, 10)
         End If
 
     End Sub
@@ -525,7 +525,7 @@ Module Digital_IO
             For x As Short = 0 To 3
                 data(x) = Asc(Mid(DCode, x + 1, 1))
             Next x
-            Call WriteMultipleRegisters(33333, data, 4)
+            Call WriteMultipleRegisters(DateCodeAddr, data, 4)
         End If
     End Sub
     Public Sub Get_Board_Data()
@@ -533,7 +533,7 @@ Module Digital_IO
         ' 33-36, serial 38-47, and three 5-character firmware fields at 48, 53 and 58. Registers
         ' 14, 32 and 37 are skipped. A zero register becomes a Chr(0) inside the string rather
         ' than ending it.
-        If ReadRegisters(33300, ReadData, 63) Then
+        If ReadRegisters(Board_Data_Addr, ReadData, 63) Then
             ' All fields are rebuilt from empty on each successful read. A failed read leaves the
             ' previous strings in place.
             Board.Logo = ""

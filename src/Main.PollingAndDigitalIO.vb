@@ -293,11 +293,11 @@ Partial Public Class Main
         ' The button text is the only record of the armed state; it is not read back from the
         ' module. Writing 1 at offset 1 arms the counter and 0 disarms it.
         If btnFunctionArm(Counter).Text = "Start" Then
-            WriteSingleRegister(DIO_Counter_Base(Counter) + 1, &H1)
+            WriteSingleRegister(DIO_Counter_Base(Counter) + Arm_Address, &H1)
             btnFunctionArm(Counter).Image = My.Resources.gq_critical
             btnFunctionArm(Counter).Text = "Stop"
         Else
-            WriteSingleRegister(DIO_Counter_Base(Counter) + 1, &H0)
+            WriteSingleRegister(DIO_Counter_Base(Counter) + Arm_Address, &H0)
             btnFunctionArm(Counter).Image = My.Resources.Start
             btnFunctionArm(Counter).Text = "Start"
         End If

@@ -236,7 +236,7 @@ ComErr:
         Dim Data(20) As UInt16
         ReadLogo = False
         On Error GoTo ComErr
-        If ReadRegisters(33300, Data, 8) Then
+        If ReadRegisters(Board_Data_Addr, Data, 8) Then
             If Input_String.ToString = "Teldabex" Then
                 Return True
             End If
