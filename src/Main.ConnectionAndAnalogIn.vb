@@ -16,15 +16,15 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        LoadForm1()
+    Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LoadMain()
     End Sub
 
     ''' <summary>
     ''' Resets the form to its disconnected state. It runs at startup and again after every
     ''' disconnect, so the timers must be stopped here before the controls are disabled.
     ''' </summary>
-    Private Sub LoadForm1()
+    Private Sub LoadMain()
         Port_Open = False
         tmrTest.Stop()
         tmrMain.Stop()
@@ -196,7 +196,7 @@ Partial Public Class Main
         If Error_Count >= ErrorLimit Then
             MsgBox("Too many communication errors have occured. " & Chr(13) & "Please check communication cable and settings and try again.", MsgBoxStyle.Critical)
         End If
-        LoadForm1()
+        LoadMain()
 
     End Sub
 

@@ -1,5 +1,4 @@
-Imports mbusmaster.net.mbusmaster
-Imports mbusmaster.net.mbusmTCPM
+Imports FieldTalk
 Imports Ivi.Visa.Interop
 Imports System.Threading
 Imports System.Timers

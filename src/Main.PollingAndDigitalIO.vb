@@ -104,7 +104,7 @@ Partial Public Class Main
                 DataUpdated = True
             End If
         Else
-            LoadForm1()
+            LoadMain()
         End If
     End Sub
     Private Sub Update_Fast()

@@ -645,7 +645,7 @@ Partial Public Class SLX_CFG_IO
 
     End Sub
 
-    Private Sub TabPage6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage5.Leave
+    Private Sub TabPage5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage5.Leave
         'Stop sd timer thread if tab deselected
         tmrSD.Stop()
     End Sub

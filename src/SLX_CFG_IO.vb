@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.Runtime.InteropServices
 Imports System.Threading
 Imports System.Math
-Imports MBUSMASTER.NET
+Imports FieldTalk
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class SLX_CFG_IO

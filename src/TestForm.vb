@@ -49,7 +49,7 @@ Public Class TestForm
         End If
 
     End Sub
-    Private Sub btnAbortTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestAbort.Click
+    Private Sub btnTestAbort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestAbort.Click
         Abort_Test = True
 
     End Sub

@@ -1,6 +1,6 @@
 Imports System.Xml
 
-Module T_XLM_CONFIG
+Module T_XML_CONFIG
 
     ''' <summary>
     ''' Writes the default file next to the executable. ReadTestXML reads children by position, so
