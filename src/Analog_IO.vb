@@ -484,9 +484,7 @@ Module Analog_IO
         Dim Q As UShort
         Dim pStart As UShort
         Dim D As UShort
-        Dim Ch As UShort
         Dim pQty As UShort
-        Dim pEnd As UShort
 
         Dim Data(Qty) As Short
 

@@ -19,7 +19,6 @@ Module Comm_FieldTalk
     Private Err_String As String = ""
     Private Comm_Errors(200) As String 'Array to hold last 201 Comm errors
 
-    Private myMasterFunct As MbusMasterFunctions
     ''' <summary>
     ''' Indexes 0 to 125 leave room for 125 registers, the Modbus maximum for one read.
     ''' </summary>

@@ -119,11 +119,11 @@ Public Class Graph
         If ckVolts.Checked Then
             ' All twelve plots share YAxis1, so setting the range through plot 0 rescales every
             ' channel.
-            CType(ArrayGraph(0).YAxis, NationalInstruments.UI.Scale).Range = New NationalInstruments.UI.Range(0.0, 5.0)
+            ArrayGraph(0).YAxis.Range = New NationalInstruments.UI.Range(0.0, 5.0)
             ArrayGraph(0).YAxis.Caption = "Volts"
         Else
             ' &HFFF is 4095, the same counts range set in the designer.
-            CType(ArrayGraph(0).YAxis, NationalInstruments.UI.Scale).Range = New NationalInstruments.UI.Range(0, &HFFF)
+            ArrayGraph(0).YAxis.Range = New NationalInstruments.UI.Range(0, &HFFF)
             ArrayGraph(0).YAxis.Caption = "Counts"
         End If
     End Sub

@@ -119,7 +119,6 @@ Public Class Read_Display
     Public Sub Log_Continuous(ByVal Qty As Int16, ByRef Data() As Short)
         Dim Cnt1 As Int16
         Dim Cnt2 As Int16
-        Dim Temp As Int16
         If dgvDataDisplay.RowCount = 0 Then     'Run the Initial config of the table
             For Cnt1 = 0 To Qty
                 dgvDataDisplay.Columns.Add(Cnt1, "Ch " & Cnt1)

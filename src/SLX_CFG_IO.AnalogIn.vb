@@ -42,7 +42,6 @@ Partial Public Class SLX_CFG_IO
 
         Dim chan As Byte
         Dim Index As Byte = 0
-        Dim i As Byte
 
         For chan = 0 To 11
             Select Case Analog_In(chan).CJC_Type
@@ -92,7 +91,7 @@ Partial Public Class SLX_CFG_IO
 
     Public Sub Update_Analog_List()
 
-        Dim chan, i As Byte
+        Dim chan As Byte
 
         lstAnalogInConfig.Items.Clear()
 
@@ -256,7 +255,7 @@ Skip_0: 'Invalid
 
     Public Sub Load_CJC_Types(ByVal Type As Byte)
 
-        Dim j, i, Index As Byte
+        Dim Index As Byte
 
         If Type = 2 Then
 
@@ -521,7 +520,6 @@ bad_limit:
     End Sub
 
     Private Sub Load_Analog_Alarm_Settings(ByVal Chan As Byte)
-        Dim J As Integer
 
         If Alarm.Mode(Chan) > 0 Then
             cboAlarmMode.SelectedIndex = Alarm.Mode(Chan) - 1

@@ -85,7 +85,6 @@ errOpen:
     ''' </summary>
     Private Function Get_Value(ByVal DataStr As String, ByRef Position As Short) As String
 
-        Dim Str_Response As String
         Dim Value As String = Nothing
         Dim tmpData As String
 
@@ -109,7 +108,6 @@ errOpen:
     ''' </summary>
     Public Sub Reset_AG34980A_Card(ByVal Slot As Short)
 
-        Dim Str_Response As String
         Dim Str_Command As String
 
         If Slot = 9 Then

@@ -200,8 +200,6 @@ errorDAC34951A_WR:
     Private Function Extract_StartChan(ByRef Start_Chan As UShort, ByRef Qty As UShort) As Boolean
         Dim Flag As Boolean = True
         Dim Loop1 As UShort = 1
-        Dim Temp1 As UShort
-        Dim Temp2 As UShort
 
 
         Do While Loop1 <= 8

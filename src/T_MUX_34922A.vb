@@ -19,12 +19,12 @@ Module T_MUX_34922A
     Dim RESDelay As UInt16 = 380          ' RESDelay is used to specify the RES conversion delay
 
     Public Sub MUX34922A_RST(ByVal Card As UInt16)
-        Dim Ahsas As String
+        Dim CmdStr As String
         ' Card is the position 1 to 8, kept in entry Card - 1. An entry of 0 means no 34922A was
         ' recorded there, so nothing is sent. A position of 0 or above 8 raises an error here.
         If MUX34922A(Card - 1) > 0 Then
-            Ahsas = "SYST:CPON " & CStr(Card)
-            Writte_AG34980A(Ahsas, False, Delay) ' Reset the 34922A switch module
+            CmdStr = "SYST:CPON " & CStr(Card)
+            Writte_AG34980A(CmdStr, False, Delay) ' Reset the 34922A switch module
         End If
     End Sub
 

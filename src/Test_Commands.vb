@@ -62,7 +62,7 @@ Module Test_Commands
 
     Public Sub Search_Test_File()
         Dim TestFile() As String
-        Dim i, j As Short
+        Dim i As Short
         Dim NoError As Boolean = True
 
         TestDirectory = ReadTestXML("TestDir")
@@ -105,7 +105,7 @@ Module Test_Commands
     Public Sub Select_Test_File(ByVal Test_File As String)
         Dim SerialNo, Command, Arg1, Arg2, Arg3, Arg4, Arg5, Comment As String
         Dim Test_Dir As String
-        Dim chr, i, j As Integer
+        Dim chr, i As Integer
         Dim DateString, TimeString As String
         Dim TempStr, Serial_Number_Error As String
 
@@ -329,15 +329,13 @@ Module Test_Commands
                                     ByVal Arg3 As String, ByVal Arg4 As String, ByVal Command_Comment As String)
         Dim Read_Back(100) As Single
         Dim RdSngl, HiSngl, LoSngl As Single
-        Dim ErrMsg, Filename As String
-        Dim MUX_Addr, Signal_Pair, Slot, Card_Type, Data_Port, Byte_Val As UShort
+        Dim Slot, Card_Type, Byte_Val As UShort
         Dim FirmwareFile, ByteStream(100) As String
         Dim i As Integer
         Dim Command, Cmd1 As String
         Dim Arg0 As String
         Dim LoSht, HiSht As Short
         Dim ByteCnt, HiShrt, LoShrt As Short
-        Dim SpclFunc As String
         Dim Data_Out, LoVolt, HiVolt As Single
 
         ' Stops a reading from the previous step appearing on this row.
@@ -691,7 +689,7 @@ Module Test_Commands
     ''' then fits the count error and loads the correction onto the board.
     ''' </summary>
     Public Sub Calibrate_DAC(ByVal Chan As Short)
-        Dim Read_Back_Voltage, Set_Vltg(), Count_Error, Count As Single
+        Dim Read_Back_Voltage, Set_Vltg(), Count As Single
         Dim Set_Voltage(15) As Single
         Dim Count_Voltage_Error(), ReadBack() As Single
         Dim Data As Byte
@@ -771,7 +769,7 @@ Module Test_Commands
     ''' </summary>
     Public Function Calibrate_Analog_Input_Offset(ByVal Chan As Short, ByVal Voltage As Single) As Boolean
         Dim Attempts As Short
-        Dim HiRange, LoRange, OldHiRange, OldLoRange As Short
+        Dim OldHiRange, OldLoRange As Short
         Dim Buffer_Data(100) As Short
         Dim SigLine, High_Count, Low_Count, Indx As Short
         Dim ByteData(2) As Short
@@ -878,7 +876,7 @@ Module Test_Commands
     ''' </summary>
     Public Function Calibrate_Analog_Input_Gain(ByVal Chan As Short, ByVal Voltage As Single) As Boolean
         Dim SigLine, Attempts As Short
-        Dim HiRange, LoRange, OldHiRange, OldLoRange As Short
+        Dim OldHiRange, OldLoRange As Short
         Dim Buffer_Data(100) As Short
         Dim High_Count, Low_Count, Indx As Short
         Dim ByteData(2) As Short
