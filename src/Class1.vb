@@ -49,19 +49,19 @@ Module Class1
 
         'Labels that describe the change of counter functions
         lblcboSetting1(0) = Main.Label17 'These 2 labels are public in class1.vb so that other forms can reference them
-        lblcboSetting2(0) = Main.Label18 'lblcboSetting check x2
-        lblcboSetting3(0) = Main.Label19 'lblcboSetting check X3
-        lbltxtSetting1(0) = Main.Label20 'lbltxtSetting check X4
-        lbltxtSetting2(0) = Main.Label21 'lbltxtSetting check X5
-        lbltxtSetting3(0) = Main.Label22 'lbltxtSetting check X6
-        lbltxtSetting4(0) = Main.Label23 'lbltxtSetting check X7
-        lblcboSetting1(1) = Main.Label24 'lblcboSetting check x2
-        lblcboSetting2(1) = Main.Label25 'lblcboSetting check x2
-        lblcboSetting3(1) = Main.Label26 'lblcboSetting check X3
-        lbltxtSetting1(1) = Main.Label27 'lbltxtSetting check X4
-        lbltxtSetting2(1) = Main.Label28 'lbltxtSetting check X5
-        lbltxtSetting3(1) = Main.Label29 'lbltxtSetting check X6
-        lbltxtSetting4(1) = Main.Label30 'lbltxtSetting check X7
+        lblcboSetting2(0) = Main.Label18
+        lblcboSetting3(0) = Main.Label19
+        lbltxtSetting1(0) = Main.Label20
+        lbltxtSetting2(0) = Main.Label21
+        lbltxtSetting3(0) = Main.Label22
+        lbltxtSetting4(0) = Main.Label23
+        lblcboSetting1(1) = Main.Label24
+        lblcboSetting2(1) = Main.Label25
+        lblcboSetting3(1) = Main.Label26
+        lbltxtSetting1(1) = Main.Label27
+        lbltxtSetting2(1) = Main.Label28
+        lbltxtSetting3(1) = Main.Label29
+        lbltxtSetting4(1) = Main.Label30
 
         cboSetting1(0) = Main.cboSettings_1
         cboSetting1(1) = Main.cboSettings_1b

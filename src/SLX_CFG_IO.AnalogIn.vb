@@ -166,14 +166,14 @@ Partial Public Class SLX_CFG_IO
 
         ' Continuous scanning is stopped around the writes and restarted afterwards.
         If ScanMode = "CONTIN" Then
-            Set_Scan_Mode(0)
+            Set_Scan_Mode(Configuration)
         End If
 
         Set_Avg_Weight(chan, avg_wei)
         Set_CJC_Config(nudAnalogIn.Value)
 
         If ScanMode = "CONTIN" Then
-            Set_Scan_Mode(1)
+            Set_Scan_Mode(Continuous)
         End If
 
         Update_Analog_List()
@@ -342,13 +342,13 @@ Skip_0: 'Invalid
 
     Private Sub btnSetAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetAlarm.Click
         If ScanMode = "CONTIN" Then
-            Set_Scan_Mode(0)
+            Set_Scan_Mode(Configuration)
         End If
 
         Set_Alarm_Settings(nudAlarmAnalog.Value)
 
         If ScanMode = "CONTIN" Then
-            Set_Scan_Mode(1)
+            Set_Scan_Mode(Continuous)
         End If
 
     End Sub
@@ -640,7 +640,7 @@ bad_limit:
         buffer(1) = 4095
 
         If ScanMode = "CONTIN" Then
-            Set_Scan_Mode(0)
+            Set_Scan_Mode(Configuration)
         End If
 
         Write_Alarm_Settings(buffer, nudAlarmAnalog.Value)
@@ -649,7 +649,7 @@ bad_limit:
         DigitalIO_Configuration()
 
         If ScanMode = "CONTIN" Then
-            Set_Scan_Mode(1)
+            Set_Scan_Mode(Continuous)
         End If
 
     End Sub

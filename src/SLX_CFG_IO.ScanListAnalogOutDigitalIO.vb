@@ -109,14 +109,14 @@ Partial Public Class SLX_CFG_IO
             ' Continuous scanning is paused around every device write on this form and resumed
             ' afterwards. Keep both halves so a running scan is restarted.
             If ScanMode = "CONTIN" Then
-                Analog_IO.Set_Scan_Mode(0)
+                Analog_IO.Set_Scan_Mode(Configuration)
             End If
 
             Analog_IO.Add_To_Scan_List(nudScanList.Value)
             Load_Analog_Scan_List()
 
             If ScanMode = "CONTIN" Then
-                Analog_IO.Set_Scan_Mode(1)
+                Analog_IO.Set_Scan_Mode(Continuous)
             End If
 
         Else
@@ -134,13 +134,13 @@ Partial Public Class SLX_CFG_IO
             For c = 0 To lstScanList.Items.Count - 1 Step 1
                 If nudScanList.Value = lstScanList.Items(c) Then
                     If ScanMode = "CONTIN" Then
-                        Analog_IO.Set_Scan_Mode(0)
+                        Analog_IO.Set_Scan_Mode(Configuration)
                     End If
 
                     Analog_IO.Delete_From_Scan_List(nudScanList.Value, lstScanList.Items.Count)
 
                     If ScanMode = "CONTIN" Then
-                        Analog_IO.Set_Scan_Mode(1)
+                        Analog_IO.Set_Scan_Mode(Continuous)
                     End If
 
                 End If
@@ -155,7 +155,7 @@ Partial Public Class SLX_CFG_IO
 
     Private Sub btnSaveAnalogIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogIn.Click
         If (ScanMode = "CONTIN") Then
-            Analog_IO.Set_Scan_Mode(0)
+            Analog_IO.Set_Scan_Mode(Configuration)
         End If
 
         ' Save code 1, a 100 ms gap, then code 3, then 1 s before scanning resumes. Keep this
@@ -167,33 +167,33 @@ Partial Public Class SLX_CFG_IO
         Delay_Miliseconds(1000)
 
         If ScanMode = "CONTIN" Then
-            Analog_IO.Set_Scan_Mode(1)
+            Analog_IO.Set_Scan_Mode(Continuous)
         End If
 
     End Sub
 
     Private Sub btnSaveAnalogIn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogIn2.Click
         If (ScanMode = "CONTIN") Then
-            Analog_IO.Set_Scan_Mode(0)
+            Analog_IO.Set_Scan_Mode(Configuration)
         End If
         Analog_IO.Save_Analog_Settings(1)
 
         Delay_Miliseconds(1000)
 
         If ScanMode = "CONTIN" Then
-            Analog_IO.Set_Scan_Mode(1)
+            Analog_IO.Set_Scan_Mode(Continuous)
         End If
     End Sub
 
     Private Sub btnSaveAnalogAlarm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogAlarm.Click
 
         If (ScanMode = "CONTIN") Then
-            Analog_IO.Set_Scan_Mode(0)
+            Analog_IO.Set_Scan_Mode(Configuration)
         End If
         Analog_IO.Save_Analog_Settings(4)
         Delay_Miliseconds(1000)
         If ScanMode = "CONTIN" Then
-            Analog_IO.Set_Scan_Mode(1)
+            Analog_IO.Set_Scan_Mode(Continuous)
         End If
     End Sub
 
@@ -204,14 +204,14 @@ Partial Public Class SLX_CFG_IO
     Private Sub btnSaveAnalogOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAnalogOut.Click
 
         If (ScanMode = "CONTIN") Then
-            Analog_IO.Set_Scan_Mode(0)
+            Analog_IO.Set_Scan_Mode(Configuration)
         End If
 
         Analog_IO.Save_Analog_Settings(2)
         Delay_Miliseconds(1000)
 
         If ScanMode = "CONTIN" Then
-            Analog_IO.Set_Scan_Mode(1)
+            Analog_IO.Set_Scan_Mode(Continuous)
         End If
     End Sub
 
@@ -233,7 +233,7 @@ Partial Public Class SLX_CFG_IO
         If (Volt >= 0 And Volt <= 5) Then
 
             If (ScanMode = "CONTIN") Then
-                Analog_IO.Set_Scan_Mode(0)
+                Analog_IO.Set_Scan_Mode(Configuration)
             End If
 
             ' Volts are stored as a count of Vresolution steps. CShort rounds to the nearest step,
@@ -243,7 +243,7 @@ Partial Public Class SLX_CFG_IO
             Load_Aout_Default()
 
             If (ScanMode = "CONTIN") Then
-                Analog_IO.Set_Scan_Mode(1)
+                Analog_IO.Set_Scan_Mode(Continuous)
             End If
 
         Else
@@ -355,14 +355,14 @@ Partial Public Class SLX_CFG_IO
     Private Sub btnSetDACInterval_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetDACInterval.Click
 
         If (ScanMode = "CONTIN") Then
-            Analog_IO.Set_Scan_Mode(0)
+            Analog_IO.Set_Scan_Mode(Configuration)
         End If
 
         Analog_IO.Output_DAC_Interval_Set(txtDACInterval.Text)
         Load_DAC_Interval()
 
         If ScanMode = "CONTIN" Then
-            Analog_IO.Set_Scan_Mode(1)
+            Analog_IO.Set_Scan_Mode(Continuous)
         End If
     End Sub
 
